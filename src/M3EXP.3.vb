@@ -1,0 +1,534 @@
+Imports System.IO
+Imports System.IO.Ports
+Imports Microsoft.Win32
+Partial Public Class M3EXP
+    Inherits System.Windows.Forms.Form
+
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        LangFile = ComboBox2.SelectedItem
+
+        Try
+            ' A missing or unreadable picture only clears the image. The language change still
+            ' goes ahead.
+            If (System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & LangDir & "\" & ComboBox2.Text & ".bmp")) Then
+                PictureBox13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & LangDir & "\" & ComboBox2.Text & ".bmp")
+            Else
+                PictureBox13.Image = Nothing
+            End If
+        Catch
+        End Try
+        ToolStripStatusLabel3.Text = ComboBox2.SelectedItem
+
+
+
+        RefreshForm(Me, ToolTip1)
+        ' Cached words are fetched again after the language change because the status text reuses
+        ' them on every tick.
+        connectword = GetWord("Connected")
+
+        PTG = GetWord("PTG")
+        Gas = GetWord("Gas")
+
+        Petrol = GetWord("Petrol")
+
+    End Sub
+
+    Private Sub tcomm_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        If tcomm.Checked = True Then
+            ts.Enabled = True
+            bkbutt0.Visible = True
+            lblcnt0.Visible = True
+            lblu0.Visible = True
+            ts.Visible = True
+            ' A non-numeric ts.Text makes the assignment fail and jumps to L0, leaving Tswap
+            ' unchanged. "-" and empty text are skipped outright.
+            On Error GoTo L0
+            If ts.Text <> "-" And ts.Text <> "" Then
+                Tswap = ts.Text
+            End If
+L0:
+
+        Else
+            ts.Enabled = False
+            bkbutt0.Visible = False
+            lblcnt0.Visible = False
+            lblu0.Visible = False
+            ts.Visible = False
+            ' Unchecking restores Tswap to 250.
+            Tswap = 250
+
+        End If
+
+    End Sub
+
+
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If acomm.Checked = True Then
+            tac.Enabled = True
+            bkbutt1.Visible = True
+            lblcnt1.Visible = True
+            lblu1.Visible = True
+            tac.Visible = True
+
+        Else
+            tac.Enabled = False
+            bkbutt1.Visible = False
+            lblcnt1.Visible = False
+            lblu1.Visible = False
+            tac.Visible = False
+            Tcold = 250
+        End If
+    End Sub
+
+    Private Sub acommp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        usbyte()
+        If acommp.Checked = True Then
+            tacp.Enabled = True
+            bkbutt2.Visible = True
+            lblcnt2.Visible = True
+            lblu2.Visible = True
+            tacp.Visible = True
+        Else
+            bkbutt2.Visible = False
+            lblcnt2.Visible = False
+            lblu2.Visible = False
+            tacp.Visible = False
+            tacp.Enabled = False
+        End If
+    End Sub
+    Sub usbyte()
+
+
+        ' Builds the option byte from scratch on every call: ssound = 1, presscomm = 2, deccomm =
+        ' 4, acommp = 128, and LSC index 0..4 adds 64, 32, 16, 8 or 4. Example: ssound and acommp
+        ' checked with LSC index 1 gives 1 + 128 + 32 = 161. Any other LSC index adds nothing.
+        usst = 0
+        Dim ua As Integer
+        If ssound.Checked = True Then usst = usst + 1
+        If presscomm.Checked = True Then usst = usst + 2
+        If deccomm.Checked = True Then usst = usst + 4
+        If acommp.Checked = True Then usst = usst + 128
+
+        Select Case LSC.SelectedIndex
+            Case 0
+                usst = usst + 64
+            Case 1
+                usst = usst + 32
+            Case 2
+                usst = usst + 16
+            Case 3
+                usst = usst + 8
+            Case 4
+                usst = usst + 4
+        End Select
+
+    End Sub
+    Private Sub presscomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If presscomm.Checked = True Then
+            ' presscomm and deccomm exclude each other. Clearing the other box runs its handler,
+            ' which also rebuilds the option byte.
+            deccomm.Checked = False
+            compresst.Enabled = True
+            bkbutt3.Visible = True
+            comdepresst.Enabled = False
+            lblcnt3.Visible = True
+            lblu3.Visible = True
+            compresst.Visible = True
+        Else
+            compresst.Enabled = False
+            bkbutt3.Visible = False
+            lblcnt3.Visible = False
+            lblu3.Visible = False
+            compresst.Visible = False
+        End If
+        usbyte()
+    End Sub
+
+    Private Sub deccomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If deccomm.Checked = True Then
+            presscomm.Checked = False
+            bkbutt4.Visible = True
+            comdepresst.Enabled = True
+            compresst.Enabled = False
+            lblcnt4.Visible = True
+            lblu4.Visible = True
+            comdepresst.Visible = True
+        Else
+            bkbutt4.Visible = False
+            comdepresst.Enabled = False
+            lblcnt4.Visible = False
+            lblu4.Visible = False
+            comdepresst.Visible = False
+        End If
+        usbyte()
+
+    End Sub
+
+    Private Sub ssound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If ssound.Checked = True Then
+            ssound.Text = GetWord("Active")
+            ' Tag keeps the untranslated key while Text holds the translated word.
+            ssound.Tag = "Active"
+            bkbutt5.Visible = True
+
+        Else
+            ssound.Text = GetWord("Disactive")
+            ssound.Tag = "Disactive"
+
+            bkbutt5.Visible = False
+        End If
+
+    End Sub
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Any error, including a failed port open, jumps to L0. This skips starting the timers and
+        ' enabling Read/Write.
+        On Error GoTo L0
+        Dim OldKey As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
+        Dim a As Integer
+        Dim plist(20) As Integer
+        Dim nomec, comport As String
+        Dim comportn As Integer
+        If connect.Checked = True Then
+
+            If PortID.Text = "AUTO" Then
+                dtREP.searchcom(1)
+
+
+                PortID.SelectedIndex = 0
+            Else
+
+                ' Value data reads like "COM3" or "COM12", so the digits from position 4 give 3 or
+                ' 12. plist holds at most 21 ports, in registry value order.
+                For a = 0 To OldKey.ValueCount - 1
+                    nomec = Mid(OldKey.GetValueNames()(a), 9)
+                    comport = OldKey.GetValue(OldKey.GetValueNames()(a))
+                    comportn = Val(Mid(comport, 4, 2))
+                    plist(a) = comportn
+                Next
+                If PortID.SelectedIndex > 0 Then
+
+
+                    ' PortID index 0 is not a registry port, so the list from index 1 maps onto
+                    ' plist shifted by one.
+                    dtREP.co.CommPort = plist(PortID.SelectedIndex - 1)
+
+                    dtREP.co.PortOpen = True
+
+                End If
+            End If
+
+            ' Live polling starts only once the port really reports open.
+            If dtREP.co.PortOpen = True Then ' the serial Port is now open
+                Monitors(True)
+                Timer1.Enabled = True
+                CensVel.Enabled = True
+                Timer2.Enabled = True
+            End If
+            ReadButton.Enabled = True
+            WriteButton.Enabled = True
+        Else
+            ' Timers stop before the port closes, so no tick runs against a closed port.
+            Timer1.Enabled = False
+            CensVel.Enabled = False
+            ToolStripStatusLabel1.Value = 0
+            Monitors(False)
+            INTMON.Text = GetWord("Disconnected")
+            INTMON.Tag = "Disconnected"
+            intmon2.Text = ""
+            dtREP.co.PortOpen = False
+            ReadButton.Enabled = False
+            WriteButton.Enabled = False
+            DisConnectionLog()
+            rxled.Image = My.Resources.led_piccolo_grigio
+            txled.Image = My.Resources.led_piccolo_grigio
+
+        End If
+L0:
+        On Error GoTo L00
+        ' coX keeps the port number that intmon2 shows while connected.
+        coX = dtREP.co.CommPort
+
+L00:
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' WriteButton is enabled only while connected, so ticks do nothing after a disconnect.
+        If WriteButton.Enabled = True Then
+            RTMREF()
+
+
+        End If
+    End Sub
+    Sub RTMREF()
+        Dim La1, La2 As Single
+        Dim Lac1 As Single
+        Dim L1, L2 As String
+
+
+        If ReadButton.Enabled = True Then
+            Label13.Text = Format(TjPet, "0.0")
+            Try
+                Dim Dis As Integer
+                ' Trim is shown negated in tenths and clamped to the TrackBar range. Example:
+                ' GasTrim 2.5 gives -25.
+                Dis = (-GasTrim * 10)
+                If Dis < TrackBar1.Maximum Then
+                    If Dis > TrackBar1.Minimum Then
+                        TrackBar1.Value = Dis
+
+                    Else
+                        TrackBar1.Value = TrackBar1.Minimum
+                    End If
+                Else
+                    TrackBar1.Value = TrackBar1.Maximum
+                End If
+            Catch
+            End Try
+
+
+            ' The rev counter reads in hundreds, so 3000 rpm shows 30.
+            contagiri.Needle.Value = Convert.ToDouble(RPM / 100)
+            e_rpm.Text = RPM
+            Label10.Text = RPM
+            If CheckBox9.Checked = True Then manometro_map.Needle.Value = Convert.ToDouble(Mapv)
+
+            emap.Text = Format(Mapv, "0.00") + " Bar"
+
+            If CheckBox10.Checked = True Then manometro_gas.Needle.Value = Convert.ToDouble(Pgas)
+
+            epgas.Text = Format(Pgas, "0.00") + " Bar"
+
+            If CheckBox16.Checked = True Then Termometro_acqua.Needle.Value = Convert.ToDouble(TWat)
+            etrid.Text = TWat & "°C"
+            If CheckBox15.Checked = True Then termometro_gas.Needle.Value = Convert.ToDouble(TGas)
+            etgas.Text = TGas & "°C"
+            If CheckBox12.Checked = True Then chart1_ref()
+
+            Labeltpet.Text = Format(TjPet, "0.0")
+            If dtREP.xgpls Then
+                Labeltgas.Text = Format(TjGas, "0.0")
+                Label19.Text = Format(GasTrim, "0.0")
+                Label20.Text = Format(GasTrim, "0.0")
+                Label19.BackColor = DispLightColor
+                Button1.Enabled = False
+
+            Else
+                Labeltgas.Text = "-"
+                Label19.Text = "-"
+                Label20.Text = "-"
+                Button1.Enabled = True
+                Label19.BackColor = DispLightColorOff
+            End If
+            chart2_refRTM()
+
+            ' The spinner advances one frame every 5 ticks and cycles through 4 frames.
+            ComCharCountPostScaler = ComCharCountPostScaler + 1
+            If ComCharCountPostScaler = 5 Then
+                ComCharCountPostScaler = 0
+                ComCharStep = ComCharStep + 1
+                Select Case ComCharStep
+                    Case 1
+                        ComChar = "--"
+                    Case 2
+                        ComChar = "\"
+                    Case 3
+                        ComChar = "|"
+                    Case 4
+                        ComChar = "/"
+                        ComCharStep = 0
+                End Select
+                INTMON.Text = connectword + " " + ComChar
+                intmon2.Text = "COM" & coX & vbCrLf & IntSpeed & dtREP.CMSTAT & vbCrLf & utente
+
+            End If
+
+
+        End If
+        L1 = "[     ]"
+        L2 = "[     ]"
+        La1 = Lambda1
+        La2 = Lambda2
+        ' Lac1 is LambdaMax * 200 mV, the width of one of five bar bands. With LambdaMax = 5, Lac1
+        ' = 1000, so 2500 mV falls in the third band "[  ░  ]". A negative reading matches no band
+        ' and keeps the empty bar.
+        Lac1 = LambdaMax / 0.005
+
+
+        If La1 > Lac1 * 4 Then
+            L1 = "[    ░]"
+        ElseIf La1 > Lac1 * 3 Then
+            L1 = "[   ░ ]"
+        ElseIf La1 > Lac1 * 2 Then
+            L1 = "[  ░  ]"
+        ElseIf La1 > Lac1 * 1 Then
+            L1 = "[ ░   ]"
+        ElseIf La1 >= 0 Then
+            L1 = "[░    ]"
+        End If
+        If La2 > Lac1 * 4 Then
+            L2 = "[    ░]"
+        ElseIf La2 > Lac1 * 3 Then
+            L2 = "[   ░ ]"
+        ElseIf La2 > Lac1 * 2 Then
+            L2 = "[  ░  ]"
+        ElseIf La2 > Lac1 * 1 Then
+            L2 = "[ ░   ]"
+        ElseIf La2 >= 0 Then
+            L2 = "[░    ]"
+        End If
+
+        Label7.Text = "O2 -1 " & Format(Lambda1, "0000") & " mV " & L1
+        Label8.Text = "O2 -2 " & Format(Lambda2, "0000") & " mV " & L2
+
+        ' A reading above 1300 mV widens the lambda scale to 5. Nothing here lowers it again.
+        If (La1 / 1000) > 1.3 Then LambdaMax = 5
+        If (La2 / 1000) > 1.3 Then LambdaMax = 5
+
+    End Sub
+    Sub chart1_ref()
+        Try
+            Const w As Short = 2
+            Dim x, y As Integer
+            x = TjPet * 10
+            y = TjGas * 10
+            Dim zz, pp, ee, icolor, n As Integer
+            n = Chart1.NValues
+            Dim pencolor, pencolor2 As Byte
+            Dim obj, a, bb, c, cc, dd, e, ee1 As Short
+            Dim vv, offsetmult As Integer
+            ' w = 2 halves every width. TjPet 4.0 gives x = 40 and a pulse of zz = 20 samples.
+            zz = x / w
+            vv = RPM
+            If vv = 0 Then vv = 1
+            ' vv is forced to at least 1 so a stopped engine cannot divide by zero. Example: RPM
+            ' 3000 gives 1200000 / 3000 / 2 = 200 samples per period, capped at 500.
+            pp = (1200000 / vv) / w
+            If pp > 500 Then pp = 500
+            offsetmult = 0
+            ' The gas pulse is longer than the petrol pulse by half the difference between the two
+            ' times.
+            ee = (y - x) / w
+            ee1 = 30 / w
+            Dim sh(1, 800) As Integer
+
+            obj = 38
+            If dtREP.xgpls Then
+                icolor = 9
+                pencolor = 7
+                e = 6
+                pencolor2 = 4
+                Chart1.Series(1).Visible = True
+            Else
+                icolor = 9
+                pencolor = 4
+                Chart1.Series(1).Visible = False
+            End If
+
+
+            ' With no pulse width or period, series 1 is left flat at level e. e is 0 unless xgpls
+            ' is set.
+            If zz > 0 And pp > 0 Then
+                For ic = 0 To obj
+                    sh(0, ic) = icolor
+                Next
+                Do While obj < n
+                    For c = obj To obj + zz
+                        sh(0, c) = pencolor
+                    Next
+                    sh(1, obj + zz) = icolor + 1
+                    For cc = obj + zz + 1 To obj + zz + 1 + pp
+                        sh(0, cc) = icolor
+                    Next
+                    obj = obj + zz + pp
+                Loop
+                obj = 38
+                For dd = 0 To obj + offsetmult
+                    sh(1, dd) = e
+                Next
+                cc = 0
+                Do While cc < n
+                    bb = obj + offsetmult + (zz - offsetmult) + ee
+                    For a = obj + offsetmult To bb
+                        ' After the first ee1 (15) samples of a gas pulse, the level alternates
+                        ' between pencolor2 and e, giving a hatched trace.
+                        If a > obj + offsetmult + ee1 Then
+                            If sh(1, a - 1) = pencolor2 Then sh(1, a) = e Else sh(1, a) = pencolor2
+                        Else
+                            sh(1, a) = pencolor2
+                        End If
+                    Next
+                    sh(1, obj + offsetmult + (zz - offsetmult) + ee) = e + 1
+                    For cc = obj + offsetmult + (zz - offsetmult) + ee + 1 To obj + offsetmult + (zz - offsetmult) + (pp + offsetmult)
+                        sh(1, cc) = e
+                    Next
+
+                    obj = obj + offsetmult + (zz - offsetmult) + (pp + 0)
+                Loop
+            Else
+                For b = 0 To n
+                    sh(1, b) = e
+                Next
+            End If
+            For b = 0 To Chart1.NValues - 1
+                Chart1.Value(0, b) = sh(0, b)
+                Chart1.Value(1, b) = sh(1, b)
+            Next
+
+
+            Chart1.Refresh()
+        Catch
+        End Try
+
+    End Sub
+    Sub chart2_refRTM()
+        If CheckBox11.Checked = True Then
+            ' RadioButton1 overwrites the single point in place. Otherwise a new point scrolls in.
+            If RadioButton1.Checked = False Then
+                AddPoint()
+            Else
+                ' Each trace is scaled to percent of its range. Example: Mapv 1.5 with MapMin 0
+                ' and MapMax 3 gives 50. Injection times divide by 0.3, so 30 gives 100.
+                If CheckBox1.Checked = True Then Chart3.Value(0, 0) = (Mapv - MapMin) / ((MapMax - MapMin) / 100)
+                If CheckBox2.Checked = True Then Chart3.Value(1, 0) = (Pgas - PrailMin) / ((PrailMax - PrailMin) / 100)
+                If CheckBox5.Checked = True Then Chart3.Value(4, 0) = (TGas - TempMin) / ((TempMax - TempMin) / 100)
+                If CheckBox6.Checked = True Then Chart3.Value(5, 0) = (TWat - TempMin) / ((TempMax - TempMin) / 100)
+                If CheckBox8.Checked = True Then Chart3.Value(7, 0) = (TjPet) / 0.3
+                If CheckBox7.Checked = True Then Chart3.Value(6, 0) = (TjGas) / 0.3
+
+                If CheckBox4.Checked = True Then Chart3.Value(3, 0) = ((Lambda1 / 1000) - LambdaMin) / ((LambdaMax - LambdaMin) / 100)
+                If CheckBox3.Checked = True Then Chart3.Value(2, 0) = ((Lambda2 / 1000) - LambdaMin) / ((LambdaMax - LambdaMin) / 100)
+
+                Chart3.Refresh()
+            End If
+        End If
+    End Sub
+    Private Sub AddPoint()
+
+        Dim i As SoftwareFX.ChartFX.COD
+        i = 17
+
+
+        ' After 45 points the real-time style is set again and the count restarts.
+        If nOffset = 45 Then
+            Chart3.RealTimeSettings.Style = CType(2, SoftwareFX.ChartFX.RealTimeStyle)
+            Chart3.Refresh()
+            nOffset = 0
+        End If
+        ' Values are written between OpenData and CloseData.
+        Chart3.OpenData(CType(129, SoftwareFX.ChartFX.COD), 2, 1)
+        If CheckBox1.Checked = True Then Chart3.Value(0, 0) = (Mapv - MapMin) / ((MapMax - MapMin) / 100)
+        If CheckBox2.Checked = True Then Chart3.Value(1, 0) = (Pgas - PrailMin) / ((PrailMax - PrailMin) / 100)
+        If CheckBox5.Checked = True Then Chart3.Value(4, 0) = (TGas - TempMin) / ((TempMax - TempMin) / 100)
+        If CheckBox6.Checked = True Then Chart3.Value(5, 0) = (TWat - TempMin) / ((TempMax - TempMin) / 100)
+        If CheckBox8.Checked = True Then Chart3.Value(7, 0) = TjPet / 0.3
+        If CheckBox7.Checked = True Then Chart3.Value(6, 0) = TjGas / 0.3
+        If CheckBox4.Checked = True Then Chart3.Value(3, 0) = ((Lambda1 / 1000) - LambdaMin) / ((LambdaMax - LambdaMin) / 100)
+        If CheckBox3.Checked = True Then Chart3.Value(2, 0) = ((Lambda2 / 1000) - LambdaMin) / ((LambdaMax - LambdaMin) / 100)
+
+
+        Chart3.Legend(0) = Format(Now, "HH:mm.ss")
+        Chart3.CloseData(i)
+        nOffset = nOffset + 1
+    End Sub
+End Class
