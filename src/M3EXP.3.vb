@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Partial Public Class M3EXP
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         LangFile = ComboBox2.SelectedItem
 
         Try
@@ -33,7 +33,7 @@ Partial Public Class M3EXP
 
     End Sub
 
-    Private Sub tcomm_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub tcomm_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcomm.CheckedChanged
         On Error Resume Next
         If tcomm.Checked = True Then
             ts.Enabled = True
@@ -63,7 +63,7 @@ L0:
     End Sub
 
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acomm.CheckedChanged
         If acomm.Checked = True Then
             tac.Enabled = True
             bkbutt1.Visible = True
@@ -81,7 +81,7 @@ L0:
         End If
     End Sub
 
-    Private Sub acommp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub acommp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acommp.CheckedChanged
         usbyte()
         If acommp.Checked = True Then
             tacp.Enabled = True
@@ -124,7 +124,7 @@ L0:
         End Select
 
     End Sub
-    Private Sub presscomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub presscomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles presscomm.CheckedChanged
         If presscomm.Checked = True Then
             ' presscomm and deccomm exclude each other. Clearing the other box runs its handler,
             ' which also rebuilds the option byte.
@@ -145,7 +145,7 @@ L0:
         usbyte()
     End Sub
 
-    Private Sub deccomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub deccomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deccomm.CheckedChanged
         If deccomm.Checked = True Then
             presscomm.Checked = False
             bkbutt4.Visible = True
@@ -165,7 +165,7 @@ L0:
 
     End Sub
 
-    Private Sub ssound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ssound_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ssound.CheckedChanged
         If ssound.Checked = True Then
             ssound.Text = GetWord("Active")
             ' Tag keeps the untranslated key while Text holds the translated word.
@@ -180,7 +180,7 @@ L0:
         End If
 
     End Sub
-    Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles connect.CheckedChanged
         ' Any error, including a failed port open, jumps to L0. This skips starting the timers and
         ' enabling Read/Write.
         On Error GoTo L0
@@ -240,8 +240,8 @@ L0:
             ReadButton.Enabled = False
             WriteButton.Enabled = False
             DisConnectionLog()
-            rxled.Image = My.Resources.led_piccolo_grigio
-            txled.Image = My.Resources.led_piccolo_grigio
+            rxled.Image = My.Resources.Resource.led_piccolo_grigio
+            txled.Image = My.Resources.Resource.led_piccolo_grigio
 
         End If
 L0:
@@ -252,7 +252,7 @@ L0:
 L00:
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' WriteButton is enabled only while connected, so ticks do nothing after a disconnect.
         If WriteButton.Enabled = True Then
             RTMREF()
@@ -530,5 +530,16 @@ L00:
         Chart3.Legend(0) = Format(Now, "HH:mm.ss")
         Chart3.CloseData(i)
         nOffset = nOffset + 1
+    End Sub
+    ''' <summary>
+    ''' Marks the link as live or not: the monitor frame follows it.
+    ''' </summary>
+    Sub Monitors(ByVal attivo As Boolean)
+        connected = attivo
+        MonitFrame.Enabled = attivo
+    End Sub
+    Private Sub M3EXP_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        SalvaIni()
+        Application.Exit()
     End Sub
 End Class

@@ -50,7 +50,7 @@ Public Class SplashScreen
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\250481").SetValue("username", TextBox1.Text)
-        Me.Dispose()
+        Me.Hide()
         M3EXP.Visible = True
         M3EXP.dcktimer.Enabled = True
     End Sub

@@ -1,0 +1,13 @@
+Namespace VarApp
+    ''' <summary>
+    ''' The application's own particulars for the splash, the reports and the logs: the assembly's own
+    ''' company and product names and the program version, a blank logo and no splash picture.
+    ''' </summary>
+    Public Class Applicazione
+        Public nome_produttore As String = My.Application.Info.CompanyName
+        Public nome_applicazione As String = My.Application.Info.ProductName
+        Public versione As String = MainVersionX
+        Public LogoProd As New PictureBox With {.Image = New Bitmap(120, 40)}
+        Public BackgroundImage As Image
+    End Class
+End Namespace

@@ -1,0 +1,15 @@
+Module creg
+    ''' <summary>
+    ''' Reads the registered user name (HKLM\SOFTWARE\250481, value "username") into utente and returns it;
+    ''' "" when none is registered.
+    ''' </summary>
+    Public Function aggiorna_utente() As String
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481", False)
+        utente = ""
+        If key IsNot Nothing Then
+            utente = key.GetValue("username", "")
+            key.Close()
+        End If
+        Return utente
+    End Function
+End Module
