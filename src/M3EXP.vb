@@ -911,11 +911,10 @@ Partial Public Class M3EXP
         '
         Me.ssound.Location = New System.Drawing.Point(100, 172)
         Me.ssound.Name = "ssound"
-        Me.ssound.Size = New System.Drawing.Size(36, 22)
+        Me.ssound.Size = New System.Drawing.Size(90, 24)
         Me.ssound.Text = "Disactive"
         Me.ssound.Tag = "Disactive"
         Me.ssound.Appearance = System.Windows.Forms.Appearance.Button
-        Me.ssound.AutoSize = True
         '
         'bkbutt5
         '
