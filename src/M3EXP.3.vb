@@ -542,4 +542,44 @@ L00:
         SalvaIni()
         Application.Exit()
     End Sub
+    Private Sub M3EXP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim lingue = OttieniLingueDisponibili()
+        If IsArray(lingue) Then ComboBox2.Items.AddRange(lingue)
+        CaricaIni()
+        CaricaDef()
+        ImpostaParametriManometri()
+        Try
+            ComboBox4.Items.AddRange(OttieniSensoriDisponibili())
+        Catch
+        End Try
+        ImpostaParametriSensoreTemperatura("Standard")
+        aggiornaschemi()
+        ComboBox2.SelectedItem = LangFile
+        If ComboBox4.Items.Contains(SPFile) Then
+            ComboBox4.SelectedItem = SPFile
+        ElseIf ComboBox4.Items.Count > 0 Then
+            ComboBox4.SelectedIndex = 0
+        End If
+    End Sub
+
+    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox4.SelectedIndexChanged
+        ImpostaParametriSensorePressione(ComboBox4.Text)
+    End Sub
+
+    ''' <summary>
+    ''' After the splash: lists AUTO and the serial ports of the registry, in its order, as dtREP.searchcom does.
+    ''' </summary>
+    Private Sub dcktimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dcktimer.Tick
+        dcktimer.Enabled = False
+        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
+        PortID.Items.Clear()
+        PortID.Items.Add("AUTO")
+        If key IsNot Nothing Then
+            For Each nome As String In key.GetValueNames()
+                Dim comPN As Integer = Val(Mid(key.GetValue(nome), 4, 2))
+                PortID.Items.Add("COM" & comPN & If(comPN > 9, "   (", "     (") & Mid(nome, 9) & ")")
+            Next
+        End If
+        PortID.SelectedIndex = 0
+    End Sub
 End Class

@@ -694,7 +694,7 @@ Partial Public Class M3EXP
         Me.tcomm.Location = New System.Drawing.Point(10, 22)
         Me.tcomm.Name = "tcomm"
         Me.tcomm.Size = New System.Drawing.Size(126, 22)
-        Me.tcomm.Text = "Temperature switch"
+        Me.tcomm.Text = "Temp. switch"
         Me.tcomm.Tag = "TempSwitch"
         '
         'bkbutt0

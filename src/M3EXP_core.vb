@@ -122,7 +122,7 @@ Module M3EXP_core
             Dim elenco() As String
             Dim stringa As String
 
-            stringa = My.Application.Info.DirectoryPath & "\" & LangDir
+            stringa = System.IO.Path.Combine(My.Application.Info.DirectoryPath, LangDir)
 
             elenco = System.IO.Directory.GetFiles(stringa, "*.dec_dict")
             ' An empty folder gives a zero-length array, so nomi(0) throws and the caller gets the
@@ -153,7 +153,7 @@ Module M3EXP_core
             Dim elenco() As String
             Dim stringa As String
 
-            stringa = My.Application.Info.DirectoryPath & "\Diagrams"
+            stringa = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "Diagrams")
 
             elenco = System.IO.Directory.GetFiles(stringa, "*.*")
             elenco = System.IO.Directory.GetFiles(stringa, "*.*")
@@ -262,7 +262,7 @@ Module M3EXP_core
         Dim elenco() As String
         Dim stringa As String
 
-        stringa = My.Application.Info.DirectoryPath & "\" & SPDir & "\"
+        stringa = System.IO.Path.Combine(My.Application.Info.DirectoryPath, SPDir) & System.IO.Path.DirectorySeparatorChar
 
         elenco = System.IO.Directory.GetFiles(stringa, "*.dec_ps")
         elenco = System.IO.Directory.GetFiles(stringa, "*.dec_ps")

@@ -43,3 +43,27 @@ Friend Module Ui
         Return CStr(key.GetValue("username"))
     End Function
 End Module
+
+''' <summary>Closes the program's message boxes as they open, and keeps their texts.</summary>
+Friend Class MessageBoxCloser
+    Implements IDisposable
+    Public ReadOnly Texts As New List(Of String)
+    Private WithEvents watch As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        watch.Start()
+    End Sub
+
+    Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().FullName.Contains("MessageBox") Then
+                Texts.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        watch.Dispose()
+    End Sub
+End Class

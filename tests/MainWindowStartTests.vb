@@ -1,0 +1,79 @@
+''' <summary>J2, J12, J13, J14: what the main window loads when it opens.</summary>
+<TestFixture(), RequiresSTA()> Public Class MainWindowStartTests
+    <SetUp()> Public Sub FreshStart()
+        File.Delete(Path.Combine(ProgramDir, "init.ini"))
+        LangFile = "Italiano"
+        Forms.M3EXP = Nothing
+        Forms.M3EXP.Show()
+    End Sub
+
+    <TearDown()> Public Sub CloseWindow()
+        Forms.M3EXP.Dispose()
+        File.Delete(Path.Combine(ProgramDir, "init.ini"))
+    End Sub
+
+    <Test()> Public Sub ChoosingALanguageRecaptionsTheWindow()
+        Dim main = Forms.M3EXP
+        CollectionAssert.AreEquivalent(New String() {"English", "Italiano"}, main.ComboBox2.Items)
+        Assert.AreEqual("Connetti", main.connect.Text)
+        main.ComboBox2.SelectedItem = "English"
+        Assert.AreEqual("Connect", main.connect.Text)
+        Assert.AreEqual("Serial number", main.Label15.Text)
+        Assert.AreEqual("English", main.ToolStripStatusLabel3.Text)
+        Assert.AreEqual("English", LangFile)
+    End Sub
+
+    <Test()> Public Sub PreferencesComeBackOnTheNextStart()
+        Forms.M3EXP.ComboBox2.SelectedItem = "English"
+        Forms.M3EXP.CheckBox3.Checked = False
+        Forms.M3EXP.RadioButton1.Checked = True
+        Forms.M3EXP.Close()
+        LangFile = "Italiano"
+        Forms.M3EXP = Nothing
+        Forms.M3EXP.Show()
+        Assert.AreEqual("English", Forms.M3EXP.ComboBox2.SelectedItem)
+        Assert.AreEqual("Connect", Forms.M3EXP.connect.Text)
+        Assert.IsFalse(Forms.M3EXP.CheckBox3.Checked)
+        Assert.IsTrue(Forms.M3EXP.CheckBox4.Checked)
+        Assert.IsTrue(Forms.M3EXP.RadioButton1.Checked)
+    End Sub
+
+    <Test()> Public Sub ShippedCalibrationFilesFeedTheConversions()
+        CollectionAssert.Contains(Forms.M3EXP.ComboBox4.Items, "Standard")
+        Assert.AreEqual("Standard", SPFile)
+        Assert.AreEqual(77, GetADCValFromPress(1.0))
+        Assert.AreEqual(0.9986, GetPressFromADCVal(77), 0.0001)
+        Assert.AreEqual(104, SetTemp(50))
+        Assert.AreEqual(50, GetTemp(104))
+        Assert.AreEqual(0, GetTemp(250))
+        Assert.AreEqual(1.2, MapMax, 0.0001)
+        Assert.AreEqual(8000, RPMmax)
+    End Sub
+
+    <Test()> Public Sub DiagramLabelsNameTheFolderFiles()
+        Assert.AreEqual("Wiring diagram.png", Forms.M3EXP.scl1.Text)
+        Assert.AreEqual("", Forms.M3EXP.scl2.Text)
+    End Sub
+
+    <Test()> Public Sub GetWordSplitsOnTheLastHashAndMatchesTheWholeKey()
+        LangFile = "English"
+        Assert.AreEqual("Gas", GetWord("Gas"))
+        Assert.AreEqual("Gas ms", GetWord("GasTime"))
+        Assert.AreEqual("", GetWord("Ga"))
+        Assert.AreEqual("", GetWord("NoSuchKey"))
+    End Sub
+
+    <Test()> Public Sub AFileWithAWrongHeaderIsRejected()
+        Dim wrong As String = Path.Combine(ProgramDir, "Pressure Sensors", "Wrong.dec_ps")
+        File.WriteAllLines(wrong, {"#Some other module", "1", "1", "1"})
+        Try
+            Using closer As New MessageBoxCloser()
+                ImpostaParametriSensorePressione("Wrong")
+                Assert.AreEqual(1, closer.Texts.Count, "message box")
+            End Using
+            Assert.AreEqual(77, GetADCValFromPress(1.0))
+        Finally
+            File.Delete(wrong)
+        End Try
+    End Sub
+End Class
