@@ -582,4 +582,23 @@ L00:
         End If
         PortID.SelectedIndex = 0
     End Sub
+    ''' <summary>
+    ''' Link speed: the frames decoded since the last tick.
+    ''' </summary>
+    Private Sub CensVel_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CensVel.Tick
+        IntSpeed = DataVX & " fr/s "
+        DataVX = 0
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        dtREP.COMTX = 45
+        Button1.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
+        Button1.BackColor = Color.Red
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
+        dtREP.COMTX = 16
+        Button5.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
+        Button5.BackColor = Color.Red
+    End Sub
 End Class
