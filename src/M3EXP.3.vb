@@ -532,10 +532,11 @@ L00:
         nOffset = nOffset + 1
     End Sub
     ''' <summary>
-    ''' Marks the link as live or not: the monitor frame follows it.
+    ''' Marks the link as live or not: the monitor frame follows it, and a new link gets its own connection log.
     ''' </summary>
     Sub Monitors(ByVal attivo As Boolean)
         connected = attivo
+        connectionLogged = False
         MonitFrame.Enabled = attivo
     End Sub
     Private Sub M3EXP_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -600,5 +601,86 @@ L00:
         dtREP.COMTX = 16
         Button5.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
         Button5.BackColor = Color.Red
+    End Sub
+
+    Private connectionLogged As Boolean
+
+    Private Sub ReadButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadButton.Click
+        ReadParam()
+    End Sub
+
+    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
+        Timer2.Enabled = False
+        ReadParam()
+    End Sub
+
+    ''' <summary>
+    ''' The read command is out until the ECU echoes it; its settings and identity follow the echo.
+    ''' </summary>
+    Private Sub readtime_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles readtime.Tick
+        If dtREP.COMTX = 0 Then
+            readtime.Enabled = False
+            txled.Image = My.Resources.Resource.led_piccolo_grigio
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Once the read is answered: shows the ECU's identity and settings, the options from the option byte,
+    ''' closes the progress box and, the first time on this connection, starts the connection log.
+    ''' </summary>
+    Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        If readtime.Enabled Then Exit Sub
+        Timer3.Enabled = False
+        Dim opzioni As Integer = usst
+        serno.Text = dtREP.IDECU
+        instll.Text = dtREP.IDINST
+        If dtREP.DATINST <> "#" Then instdt.Text = dtREP.DATINST
+        HWV.Text = dtREP.HWV
+        FWV.Text = dtREP.FWV
+        ts.Text = Tswap
+        tac.Text = Tcold
+        compresst.Text = Format(Compressv, "0.0")
+        comdepresst.Text = Format(Comdepressv, "0.0")
+        tacp.Text = Format(Pacv, "0.0")
+        tcomm.Checked = Tswap > 0
+        acomm.Checked = Tcold > 0
+        ssound.Checked = (opzioni And 1) <> 0
+        presscomm.Checked = (opzioni And 2) <> 0
+        deccomm.Checked = (opzioni And 4) <> 0
+        acommp.Checked = (opzioni And 128) <> 0
+        LSC.SelectedIndex = If((opzioni And 124) = 0, -1, 7 - get_num_from_byte(opzioni And 124))
+        PPI.Close()
+        If Not connectionLogged Then
+            ConnectionLog()
+            connectionLogged = True
+        End If
+    End Sub
+
+    Private Sub WriteButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WriteButton.Click
+        Compressv = Val(compresst.Text)
+        Comdepressv = Val(comdepresst.Text)
+        Pacv = Val(tacp.Text)
+        PPI.Label1.Text = "Writing settings.."
+        PPI.ProgressBar1.Visible = True
+        PPI.Show()
+        dtREP.UPLOADSTART.Enabled = True
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button6.Click
+        DefTcomm = tcomm.Checked
+        DefAcomm = acomm.Checked
+        DefAcommp = acommp.Checked
+        DefPressComm = presscomm.Checked
+        DefDecComm = deccomm.Checked
+        DefSound = ssound.Checked
+        DefTs = Val(ts.Text)
+        DefTac = Val(tac.Text)
+        DefCommPressT = If(deccomm.Checked, comdepresst.Text, compresst.Text)
+        DefPacT = tacp.Text
+        SalvaDef()
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
+        RestoreDefault()
     End Sub
 End Class
