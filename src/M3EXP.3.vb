@@ -626,7 +626,8 @@ L00:
 
     ''' <summary>
     ''' Once the read is answered: shows the ECU's identity and settings, the options from the option byte,
-    ''' closes the progress box and, the first time on this connection, starts the connection log.
+    ''' closes the progress box and, the first time on this connection, starts the connection log. An ECU that
+    ''' holds no installer gets its first init.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readtime.Enabled Then Exit Sub
@@ -654,6 +655,11 @@ L00:
             ConnectionLog()
             connectionLogged = True
         End If
+        If Replace(Replace(dtREP.IDINST, Chr(255), ""), " ", "") = "" Then dtREP.newinst()
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
+        UploaderX.Show()
     End Sub
 
     Private Sub WriteButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WriteButton.Click

@@ -1,9 +1,30 @@
 Imports System.Console
 
 
+''' <summary>
+''' The ECU identity box: the window that shows dtREP's GroupBox1 and writes what it holds.
+''' </summary>
 Public Class UploaderX
+    Inherits System.Windows.Forms.Form
+    Private WithEvents scrivi As Button = dtREP.Button1
 
-    Private Sub Uploader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub New()
+        Text = "ECU identity"
+        FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        dtREP.GroupBox1.Location = New Point(0, 0)
+        ClientSize = dtREP.GroupBox1.Size
+        Controls.Add(dtREP.GroupBox1)
+        AddHandler dtREP.STATSTEPChanged, AddressOf statstep_TextChanged
+    End Sub
+
+    Private Sub UploaderX_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
+    End Sub
+
+    Private Sub Uploader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         dtREP.TextBox1.Text = M3EXP.serno.Text
         dtREP.TextBox2.Text = M3EXP.instll.Text
         dtREP.TextBox3.Text = M3EXP.instdt.Text
@@ -11,7 +32,7 @@ Public Class UploaderX
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles scrivi.Click
         Dim i As Integer
         Dim k As Integer
         idecu = dtREP.TextBox1.Text
@@ -46,6 +67,7 @@ Public Class UploaderX
         ' 224 to 239 spans sixteen addresses, the padded installer width.
         dtREP.stadd = 224
         dtREP.spadd = 239
+        dtREP.EEUPFLAG = True
         dtREP.eeupframe = True
 
     End Sub
@@ -53,6 +75,7 @@ Public Class UploaderX
         dtREP.ecount = 0
         dtREP.stadd = 241
         dtREP.spadd = 243
+        dtREP.EEUPFLAG = True
         dtREP.eeupframe = True
 
     End Sub

@@ -47,7 +47,20 @@ Friend Class dtREP
 	Public HWV As String
 	Public FWV As String
 	Public EEUPFLAG As Boolean
-	Public STATSTEP As Integer
+	Private statStepValue As Integer
+	''' <summary>
+	''' The identity write's step; each assignment raises STATSTEPChanged, as the step's text box once did.
+	''' </summary>
+	Public Event STATSTEPChanged As EventHandler
+	Public Property STATSTEP() As Integer
+		Get
+			Return statStepValue
+		End Get
+		Set(ByVal value As Integer)
+			statStepValue = value
+			RaiseEvent STATSTEPChanged(Me, EventArgs.Empty)
+		End Set
+	End Property
 	Public instdtupflag, dateupflag As Boolean
 	Public EVFLAG As Boolean
 	Public EMUFLAG As Boolean
@@ -524,6 +537,9 @@ AGAIN:
             utente = utente & " "
         Next
         StringUploadString = utente
+        ' Four bytes go out for each of the 16 installer and 3 date characters, and for the pending byte first.
+        eupp = 0
+        eunob = 80
         StringUploadLenght = 16
         StringUploadStart = 224
         instdtupflag = True

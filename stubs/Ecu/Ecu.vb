@@ -62,27 +62,24 @@ Public Class Ecu
             Try
                 Using client As TcpClient = listener.AcceptTcpClient()
                     client.NoDelay = True
-                    Talk(client.GetStream())
+                    Talk(client)
                 End Using
             Catch ex As Exception When TypeOf ex Is IO.IOException OrElse TypeOf ex Is SocketException OrElse TypeOf ex Is ObjectDisposedException
             End Try
         End While
     End Sub
 
-    Private Sub Talk(ByVal line As NetworkStream)
-        line.ReadTimeout = 100
+    Private Sub Talk(ByVal client As TcpClient)
+        Dim line As NetworkStream = client.GetStream()
         While running
             For Each reading In LiveReadings()
                 Send(line, reading.Key, reading.Value)
                 Thread.Sleep(3)
             Next
             Send(line, 132, 0)
+            If Not client.Client.Poll(100000, SelectMode.SelectRead) Then Continue While
             Dim answer(0) As Byte
-            Try
-                If line.Read(answer, 0, 1) = 0 Then Return
-            Catch ex As IO.IOException When TypeOf ex.InnerException Is SocketException AndAlso CType(ex.InnerException, SocketException).SocketErrorCode = SocketError.TimedOut
-                Continue While
-            End Try
+            If line.Read(answer, 0, 1) = 0 Then Return
             Send(line, 197, answer(0))
             Receive(line, answer(0))
         End While
@@ -92,7 +89,9 @@ Public Class Ecu
         line.Write(New Byte() {SyncByte, CByte(address), 53, CByte(data), 170}, 0, 5)
     End Sub
 
+    ''' <summary>A space is the program's keep-alive: where an address or the 15 marker is due, it is passed over.</summary>
     Private Sub Receive(ByVal line As NetworkStream, ByVal b As Byte)
+        If b = 32 AndAlso (writeStep = 1 OrElse writeStep = 2) Then Return
         Select Case writeStep
             Case 1
                 writeAddress = b
