@@ -1,16 +1,7 @@
 ''' <summary>J7, J8: writing the ECU identity from the identity box, and the first init of a blank ECU.</summary>
-<TestFixture(), RequiresSTA()> Public Class IdentityTests
-    Private ecu As EcuStandIn.Ecu
+<TestFixture()> Public Class IdentityTests
+    Inherits EcuFixture
 
-    <SetUp()> Public Sub StartTheEcu()
-        ecu = StartEcu()
-        Forms.M3EXP = Nothing
-    End Sub
-
-    <TearDown()> Public Sub StopTheEcu()
-        StopEcu(ecu)
-        Forms.M3EXP.Dispose()
-    End Sub
 
     Private Function Stored(ByVal address As Integer, ByVal count As Integer) As String
         Return New String(Enumerable.Range(address, count).Select(Function(a) ChrW(ecu.Eeprom(a))).ToArray())

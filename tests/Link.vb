@@ -80,3 +80,18 @@ Friend Class RawPeer
         listener.Stop()
     End Sub
 End Class
+
+''' <summary>A fixture whose tests each get a fresh ECU stand-in and a fresh main window.</summary>
+<RequiresSTA()> Public MustInherit Class EcuFixture
+    Protected ecu As EcuStandIn.Ecu
+
+    <SetUp()> Public Sub StartTheEcu()
+        ecu = StartEcu()
+        Forms.M3EXP = Nothing
+    End Sub
+
+    <TearDown()> Public Sub StopTheEcu()
+        StopEcu(ecu)
+        Forms.M3EXP.Dispose()
+    End Sub
+End Class

@@ -1,16 +1,7 @@
 ''' <summary>J3, J4, J10: connect and disconnect, the live monitor and the ECU commands, with the ECU stand-in.</summary>
-<TestFixture(), RequiresSTA()> Public Class LinkTests
-    Private ecu As EcuStandIn.Ecu
+<TestFixture()> Public Class LinkTests
+    Inherits EcuFixture
 
-    <SetUp()> Public Sub StartTheEcu()
-        ecu = StartEcu()
-        Forms.M3EXP = Nothing
-    End Sub
-
-    <TearDown()> Public Sub StopTheEcu()
-        StopEcu(ecu)
-        Forms.M3EXP.Dispose()
-    End Sub
 
     <Test()> Public Sub ConnectStartsTheLiveTimersAndDisconnectStopsThem()
         ConnectToEcu()

@@ -1,17 +1,14 @@
 ''' <summary>J5, J6, J9, J11: reading and writing the ECU's settings, the setup options and the defaults.</summary>
-<TestFixture(), RequiresSTA()> Public Class SettingsTests
-    Private ecu As EcuStandIn.Ecu
+<TestFixture()> Public Class SettingsTests
+    Inherits EcuFixture
 
-    <SetUp()> Public Sub StartTheEcu()
+    <SetUp()> Public Sub PrepareTheEcu()
         File.Delete(Path.Combine(ProgramDir, "defaults.def"))
-        ecu = StartEcu()
-        Forms.M3EXP = Nothing
+        Store(224, "Fitter          ")
         Forms.M3EXP.Show()
     End Sub
 
-    <TearDown()> Public Sub StopTheEcu()
-        StopEcu(ecu)
-        Forms.M3EXP.Dispose()
+    <TearDown()> Public Sub DropTheDefaults()
         File.Delete(Path.Combine(ProgramDir, "defaults.def"))
     End Sub
 
