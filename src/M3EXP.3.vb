@@ -555,6 +555,7 @@ L00:
         End Try
         ImpostaParametriSensoreTemperatura("Standard")
         aggiornaschemi()
+        AddHandler PrintDocument1.PrintPage, AddressOf PrintReport
         ComboBox2.SelectedItem = LangFile
         If ComboBox4.Items.Contains(SPFile) Then
             ComboBox4.SelectedItem = SPFile
@@ -660,6 +661,10 @@ L00:
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click
         UploaderX.Show()
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
+        rapp.Show()
     End Sub
 
     Private Sub WriteButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WriteButton.Click

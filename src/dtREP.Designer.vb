@@ -173,7 +173,7 @@ Me.GroupBox1.Name = "GroupBox1"
 Me.GroupBox1.Size = New System.Drawing.Size(314, 394)
 Me.GroupBox1.TabIndex = 1
 Me.GroupBox1.TabStop = False
-Me.GroupBox1.Text = "GroupBox1"
+Me.GroupBox1.Text = "ECU identity"
 '
 'Button1
 '
@@ -193,7 +193,7 @@ Me.idtframe.Name = "idtframe"
 Me.idtframe.Size = New System.Drawing.Size(302, 92)
 Me.idtframe.TabIndex = 2
 Me.idtframe.TabStop = False
-Me.idtframe.Text = "GroupBox4"
+Me.idtframe.Text = "Install date (ddmmyy)"
 '
 'TextBox3
 '
@@ -210,7 +210,7 @@ Me.iddt.Location = New System.Drawing.Point(6, 43)
 Me.iddt.Name = "iddt"
 Me.iddt.Size = New System.Drawing.Size(81, 18)
 Me.iddt.TabIndex = 4
-Me.iddt.Text = "CheckBox2"
+Me.iddt.Text = "Write"
 Me.iddt.UseVisualStyleBackColor = True
 '
 'GroupBox3
@@ -221,7 +221,7 @@ Me.GroupBox3.Name = "GroupBox3"
 Me.GroupBox3.Size = New System.Drawing.Size(302, 92)
 Me.GroupBox3.TabIndex = 1
 Me.GroupBox3.TabStop = False
-Me.GroupBox3.Text = "GroupBox3"
+Me.GroupBox3.Text = "Installer"
 '
 'TextBox2
 '
@@ -240,7 +240,7 @@ Me.dtframe.Name = "dtframe"
 Me.dtframe.Size = New System.Drawing.Size(302, 92)
 Me.dtframe.TabIndex = 0
 Me.dtframe.TabStop = False
-Me.dtframe.Text = "GroupBox2"
+Me.dtframe.Text = "Serial number"
 '
 'TextBox1
 '
@@ -257,7 +257,7 @@ Me.idck.Location = New System.Drawing.Point(5, 40)
 Me.idck.Name = "idck"
 Me.idck.Size = New System.Drawing.Size(81, 18)
 Me.idck.TabIndex = 3
-Me.idck.Text = "CheckBox1"
+Me.idck.Text = "Write"
 Me.idck.UseVisualStyleBackColor = True
 '
 'stft

@@ -133,4 +133,39 @@ Public Class rapp
         Me.ResumeLayout(False)
         Me.PerformLayout()
     End Sub
+
+    ''' <summary>
+    ''' Fills the report with the ECU data that the main window shows.
+    ''' </summary>
+    Private Sub rapp_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim main As M3EXP = M3EXP
+        Label1.Text = Riga(main.Label15.Text, main.serno.Text)
+        Label2.Text = Riga(main.Label17.Text, main.instll.Text)
+        Label3.Text = Riga(main.Label18.Text, main.instdt.Text)
+        Label4.Text = Riga(main.labelhw.Text, main.HWV.Text)
+        Label5.Text = Riga(main.labelfw.Text, main.FWV.Text)
+        Label6.Text = Riga(main.tcomm.Text, If(main.tcomm.Checked, main.ts.Text & " " & main.lblu0.Text, "-"))
+        Label7.Text = Riga(main.acomm.Text, If(main.acomm.Checked, main.tac.Text & " " & main.lblu1.Text, "-"))
+        Label8.Text = Riga(main.acommp.Text, If(main.acommp.Checked, main.tacp.Text & " " & main.lblu2.Text, "-"))
+        If main.deccomm.Checked Then
+            Label9.Text = Riga(main.deccomm.Text, main.comdepresst.Text & " " & main.lblu4.Text)
+        Else
+            Label9.Text = Riga(main.presscomm.Text, If(main.presscomm.Checked, main.compresst.Text & " " & main.lblu3.Text, "-"))
+        End If
+        Label10.Text = Riga(main.Label21.Text, main.ssound.Text) & " - " & Riga(main.Label23.Text, main.LSC.Text)
+        RefreshForm(Me, M3EXP.ToolTip1)
+    End Sub
+
+    Private Function Riga(ByVal caption As String, ByVal value As String) As String
+        Return caption & " : " & value
+    End Function
+
+    Private Sub PrintButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintButton.Click
+        M3EXP.PrintDialog1.Document = M3EXP.PrintDocument1
+        If M3EXP.PrintDialog1.ShowDialog() = DialogResult.OK Then M3EXP.PrintDocument1.Print()
+    End Sub
+
+    Private Sub SaveButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+        LogReport()
+    End Sub
 End Class
