@@ -6,8 +6,14 @@ Namespace VarApp
     Public Class Applicazione
         Public nome_produttore As String = My.Application.Info.CompanyName
         Public nome_applicazione As String = My.Application.Info.ProductName
-        Public versione As String = MainVersionX
         Public LogoProd As New PictureBox With {.Image = New Bitmap(120, 40)}
         Public BackgroundImage As Image
+
+        ' A property, since M3EXP_core creates this class before it sets the version.
+        Public ReadOnly Property versione() As String
+            Get
+                Return MainVersionX
+            End Get
+        End Property
     End Class
 End Namespace
