@@ -569,19 +569,11 @@ L00:
     End Sub
 
     ''' <summary>
-    ''' After the splash: lists AUTO and the serial ports of the registry, in its order, as dtREP.searchcom does.
+    ''' After the splash: lists AUTO and the serial ports of the registry.
     ''' </summary>
     Private Sub dcktimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dcktimer.Tick
         dcktimer.Enabled = False
-        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
-        PortID.Items.Clear()
-        PortID.Items.Add("AUTO")
-        If key IsNot Nothing Then
-            For Each nome As String In key.GetValueNames()
-                Dim comPN As Integer = Val(Mid(key.GetValue(nome), 4, 2))
-                PortID.Items.Add("COM" & comPN & If(comPN > 9, "   (", "     (") & Mid(nome, 9) & ")")
-            Next
-        End If
+        dtREP.elencaporte()
         PortID.SelectedIndex = 0
     End Sub
     ''' <summary>
@@ -592,16 +584,14 @@ L00:
         DataVX = 0
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
-        dtREP.COMTX = 45
-        Button1.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
-        Button1.BackColor = Color.Red
-    End Sub
-
-    Private Sub Button5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button5.Click
-        dtREP.COMTX = 16
-        Button5.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
-        Button5.BackColor = Color.Red
+    ''' <summary>
+    ''' The ECU commands: Button1 sends 45, Button5 sends 16; the button stays red until the ECU echoes it.
+    ''' </summary>
+    Private Sub Comando_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click, Button5.Click
+        Dim pulsante As Button = sender
+        dtREP.COMTX = If(pulsante Is Button1, 45, 16)
+        pulsante.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
+        pulsante.BackColor = Color.Red
     End Sub
 
     Private connectionLogged As Boolean

@@ -551,11 +551,12 @@ AGAIN:
         PPI.ProgressBar1.Visible = False
         PPI.Show()
     End Sub
-    Public Sub searchcom(ByVal startport As Integer)
-        Dim keycounter As Integer
+    ''' <summary>
+    ''' Lists AUTO and the serial ports of the registry, in its order, on PortID; returns their numbers.
+    ''' </summary>
+    Public Function elencaporte() As Integer()
         Dim valuecounter As Integer
         Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
-
         Dim comName As String
         Dim comValue As String
         Dim comPN As Integer
@@ -563,6 +564,7 @@ AGAIN:
         Dim comp(20) As Integer
         My.Forms.M3EXP.PortID.Items.Clear() ' metterà questi valori nella box
         My.Forms.M3EXP.PortID.Items.Add("AUTO")
+        If key Is Nothing Then Return comp
 
         For valuecounter = 0 To key.ValueCount - 1
             ' Value names are cut from the ninth character, dropping the eight-character device
@@ -577,6 +579,12 @@ AGAIN:
             End If
             comp(valuecounter) = comPN
         Next
+        Return comp
+    End Function
+    Public Sub searchcom(ByVal startport As Integer)
+        Dim keycounter As Integer
+        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
+        Dim comp() As Integer = elencaporte()
         Try
 
         Catch

@@ -19,9 +19,7 @@
     End Sub
 
     <Test()> Public Sub TheIdentityBoxWritesSerialInstallerAndDate()
-        For i = 0 To 15
-            ecu.Eeprom(224 + i) = CByte(AscW("Old Fitter      "(i)))
-        Next
+        Store(224, "Old Fitter      ")
         ConnectToEcu()
         Dim main = Forms.M3EXP
         Assert.IsTrue(PumpUntil(Function() Not main.Timer3.Enabled And main.HWV.Text <> "-"), "first read")

@@ -94,4 +94,11 @@ End Class
         StopEcu(ecu)
         Forms.M3EXP.Dispose()
     End Sub
+
+    ''' <summary>Puts the text's characters into the ECU's EEPROM from the address on.</summary>
+    Protected Sub Store(ByVal address As Integer, ByVal text As String)
+        For i = 0 To text.Length - 1
+            ecu.Eeprom(address + i) = CByte(AscW(text(i)))
+        Next
+    End Sub
 End Class

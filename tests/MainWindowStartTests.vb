@@ -69,7 +69,7 @@
         Try
             Using closer As New MessageBoxCloser()
                 ImpostaParametriSensorePressione("Wrong")
-                Assert.AreEqual(1, closer.Texts.Count, "message box")
+                Assert.AreEqual(1, closer.Closed, "message box")
             End Using
             Assert.AreEqual(77, GetADCValFromPress(1.0))
         Finally

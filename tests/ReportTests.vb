@@ -3,10 +3,8 @@
     Inherits EcuFixture
 
     <Test()> Public Sub TheReportShowsTheEcuAndIsSavedAndPrinted()
-        For i = 0 To 7
-            ecu.Eeprom(248 + i) = CByte(AscW("RP000777"(i)))
-            ecu.Eeprom(224 + i) = CByte(AscW("Reporter"(i)))
-        Next
+        Store(248, "RP000777")
+        Store(224, "Reporter")
         ConnectToEcu()
         Dim main = Forms.M3EXP
         Assert.IsTrue(PumpUntil(Function() Not main.Timer3.Enabled And main.serno.Text = "RP000777"), "read")

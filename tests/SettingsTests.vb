@@ -12,12 +12,6 @@
         File.Delete(Path.Combine(ProgramDir, "defaults.def"))
     End Sub
 
-    Private Sub Store(ByVal address As Integer, ByVal text As String)
-        For i = 0 To text.Length - 1
-            ecu.Eeprom(address + i) = CByte(AscW(text(i)))
-        Next
-    End Sub
-
     ''' <summary>Connects; the connection's first read then runs through Timer2.</summary>
     Private Sub ConnectAndRead()
         ConnectToEcu()

@@ -44,10 +44,10 @@ Friend Module Ui
     End Function
 End Module
 
-''' <summary>Closes the program's message boxes as they open, and keeps their texts.</summary>
+''' <summary>Closes the program's message boxes as they open, and counts them.</summary>
 Friend Class MessageBoxCloser
     Implements IDisposable
-    Public ReadOnly Texts As New List(Of String)
+    Public Closed As Integer
     Private WithEvents watch As New Timer With {.Interval = 50}
 
     Public Sub New()
@@ -57,7 +57,7 @@ Friend Class MessageBoxCloser
     Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If f.GetType().FullName.Contains("MessageBox") Then
-                Texts.Add(String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text)))
+                Closed += 1
                 f.Close()
             End If
         Next

@@ -1,5 +1,6 @@
 ' Starts the ECU stand-in: EcuStandIn [--com N] [--eeprom FILE]. It listens for COM N (default 3) on TCP port
-' (M3EXP_COMM_TCP_BASE or 47000) + N, registers COM N in the registry and runs until it is stopped.
+' (the MSComm stand-in's base: M3EXP_COMM_TCP_BASE or 47000) + N, registers COM N in the registry and runs
+' until it is stopped.
 Module Program
     Sub Main(ByVal args As String())
         Dim comPort As Integer = 3
@@ -8,8 +9,7 @@ Module Program
             If args(i) = "--com" Then comPort = CInt(args(i + 1))
             If args(i) = "--eeprom" Then eepromFile = args(i + 1)
         Next
-        Dim setting As String = Environment.GetEnvironmentVariable("M3EXP_COMM_TCP_BASE")
-        Dim tcpBase As Integer = If(String.IsNullOrEmpty(setting), 47000, CInt(setting))
+        Dim tcpBase As Integer = AxMSCommLib.AxMSComm.TcpBase
         Dim unit As New Ecu(tcpBase + comPort, eepromFile)
         Ecu.RegisterPort(comPort)
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Ecu.UnregisterPort(comPort)
