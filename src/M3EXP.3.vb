@@ -544,6 +544,7 @@ L00:
         Application.Exit()
     End Sub
     Private Sub M3EXP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        creg.aggiorna_utente()
         Dim lingue = OttieniLingueDisponibili()
         If IsArray(lingue) Then ComboBox2.Items.AddRange(lingue)
         CaricaIni()
@@ -617,8 +618,8 @@ L00:
 
     ''' <summary>
     ''' Once the read is answered: shows the ECU's identity and settings, the options from the option byte,
-    ''' closes the progress box and, the first time on this connection, starts the connection log. An ECU that
-    ''' holds no installer gets its first init.
+    ''' closes the progress box and, the first time on this connection, starts the connection log. An ECU whose
+    ''' installer bytes read back as 255 (never initialised) gets its first init.
     ''' </summary>
     Private Sub Timer3_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer3.Tick
         If readtime.Enabled Then Exit Sub
@@ -646,7 +647,7 @@ L00:
             ConnectionLog()
             connectionLogged = True
         End If
-        If Replace(Replace(dtREP.IDINST, Chr(255), ""), " ", "") = "" Then dtREP.newinst()
+        If dtREP.IDINST = StrDup(16, Chr(255)) Then dtREP.newinst()
     End Sub
 
     Private Sub Button4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button4.Click

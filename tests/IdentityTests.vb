@@ -7,15 +7,37 @@
         Return New String(Enumerable.Range(address, count).Select(Function(a) ChrW(ecu.Eeprom(a))).ToArray())
     End Function
 
-    <Test()> Public Sub ABlankEcuGetsTheUserAsInstallerAndTodaysDate()
-        utente = "Fitter Three"
+    <Test()> Public Sub ABlankEcuGetsTheNewlyRegisteredUserAsInstallerAndTodaysDate()
+        Dim savedUser As String = RegisteredUser()
+        SetRegisteredUser(Nothing)
+        Dim splash As New SplashScreen()
+        Try
+            splash.Show()
+            Assert.IsTrue(PumpUntil(Function() splash.GroupBox1.Visible), "registration box")
+            splash.TextBox1.Text = "Nuovo Utente"
+            splash.Button1.PerformClick()
+            ConnectToEcu()
+            Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.intmon2.Text = "Init!"), "first init")
+            Assert.IsFalse(Forms.M3EXP.Enabled)
+            Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.Enabled, 30), "init done")
+            Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.instll.Text = "Nuovo Utente    "), "read back")
+            Assert.AreEqual("Nuovo Utente    ", Stored(224, 16))
+            CollectionAssert.AreEqual({Now.Day, Now.Month, Now.Year - 2000}, {ecu.Eeprom(241), ecu.Eeprom(242), ecu.Eeprom(243)})
+        Finally
+            SetRegisteredUser(savedUser)
+            splash.Dispose()
+        End Try
+    End Sub
+
+    <Test()> Public Sub AnInstallerOfSpacesGetsNoFirstInit()
+        Store(224, Space(16))
+        Dim before As Byte() = CType(ecu.Eeprom.Clone(), Byte())
         ConnectToEcu()
-        Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.intmon2.Text = "Init!"), "first init")
-        Assert.IsFalse(Forms.M3EXP.Enabled)
-        Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.Enabled, 30), "init done " & Stored(224, 16) & " " & dtREP.dateupflag & dtREP.instdtupflag & dtREP.EEUPFLAG & " " & dtREP.DATOTX & " " & StringUploadString.Length)
-        Assert.IsTrue(PumpUntil(Function() Forms.M3EXP.instll.Text = "Fitter Three    "), "read back")
-        Assert.AreEqual("Fitter Three    ", Stored(224, 16))
-        CollectionAssert.AreEqual({Now.Day, Now.Month, Now.Year - 2000}, {ecu.Eeprom(241), ecu.Eeprom(242), ecu.Eeprom(243)})
+        Assert.IsTrue(PumpUntil(Function() Not Forms.M3EXP.Timer2.Enabled And Not Forms.M3EXP.Timer3.Enabled And Forms.M3EXP.HWV.Text <> "-"), "read")
+        Pump(1)
+        Assert.AreNotEqual("Init!", Forms.M3EXP.intmon2.Text)
+        Assert.IsTrue(Forms.M3EXP.Enabled)
+        CollectionAssert.AreEqual(before, ecu.Eeprom)
     End Sub
 
     <Test()> Public Sub TheIdentityBoxWritesSerialInstallerAndDate()
