@@ -545,7 +545,7 @@ L00:
     End Sub
     Private Sub M3EXP_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         creg.aggiorna_utente()
-        Dim lingue = OttieniLingueDisponibili()
+        Dim lingue As Object = OttieniLingueDisponibili()
         If IsArray(lingue) Then ComboBox2.Items.AddRange(lingue)
         CaricaIni()
         CaricaDef()
@@ -590,12 +590,14 @@ L00:
     ''' </summary>
     Private Sub Comando_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click, Button5.Click
         Dim pulsante As Button = sender
-        dtREP.COMTX = If(pulsante Is Button1, 45, 16)
+        If pulsante Is Button1 Then
+            dtREP.COMTX = 45
+        Else
+            dtREP.COMTX = 16
+        End If
         pulsante.BackgroundImage = My.Resources.Resource.led_piccolo_rosso
         pulsante.BackColor = Color.Red
     End Sub
-
-    Private connectionLogged As Boolean
 
     Private Sub ReadButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadButton.Click
         ReadParam()
@@ -641,7 +643,11 @@ L00:
         presscomm.Checked = (opzioni And 2) <> 0
         deccomm.Checked = (opzioni And 4) <> 0
         acommp.Checked = (opzioni And 128) <> 0
-        LSC.SelectedIndex = If((opzioni And 124) = 0, -1, 7 - get_num_from_byte(opzioni And 124))
+        If (opzioni And 124) = 0 Then
+            LSC.SelectedIndex = -1
+        Else
+            LSC.SelectedIndex = 7 - get_num_from_byte(opzioni And 124)
+        End If
         PPI.Close()
         If Not connectionLogged Then
             ConnectionLog()
@@ -677,7 +683,11 @@ L00:
         DefSound = ssound.Checked
         DefTs = Val(ts.Text)
         DefTac = Val(tac.Text)
-        DefCommPressT = If(deccomm.Checked, comdepresst.Text, compresst.Text)
+        If deccomm.Checked Then
+            DefCommPressT = comdepresst.Text
+        Else
+            DefCommPressT = compresst.Text
+        End If
         DefPacT = tacp.Text
         SalvaDef()
     End Sub

@@ -1490,6 +1490,10 @@ Partial Public Class M3EXP
     ''' Unlike the fields above, this one is Public, so other classes can read and change it.
     ''' </summary>
     Public SernoX As String
+    ''' <summary>
+    ''' Whether this connection's log has been started; Monitors clears it for each new link.
+    ''' </summary>
+    Private connectionLogged As Boolean
 #End Region
 
 #Region " PLUG IN PARAMETERS VARIABLES and Declarations"

@@ -6,8 +6,12 @@ Namespace VarApp
     Public Class Applicazione
         Public nome_produttore As String = My.Application.Info.CompanyName
         Public nome_applicazione As String = My.Application.Info.ProductName
-        Public LogoProd As New PictureBox With {.Image = New Bitmap(120, 40)}
+        Public LogoProd As New PictureBox
         Public BackgroundImage As Image
+
+        Public Sub New()
+            LogoProd.Image = New Bitmap(120, 40)
+        End Sub
 
         ' A property, since M3EXP_core creates this class before it sets the version.
         Public ReadOnly Property versione() As String

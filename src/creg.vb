@@ -6,7 +6,7 @@ Module creg
     Public Function aggiorna_utente() As String
         Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481", False)
         utente = ""
-        If key IsNot Nothing Then
+        If Not key Is Nothing Then
             utente = key.GetValue("username", "")
             key.Close()
         End If

@@ -144,13 +144,13 @@ Public Class rapp
         Label3.Text = Riga(main.Label18.Text, main.instdt.Text)
         Label4.Text = Riga(main.labelhw.Text, main.HWV.Text)
         Label5.Text = Riga(main.labelfw.Text, main.FWV.Text)
-        Label6.Text = Riga(main.tcomm.Text, If(main.tcomm.Checked, main.ts.Text & " " & main.lblu0.Text, "-"))
-        Label7.Text = Riga(main.acomm.Text, If(main.acomm.Checked, main.tac.Text & " " & main.lblu1.Text, "-"))
-        Label8.Text = Riga(main.acommp.Text, If(main.acommp.Checked, main.tacp.Text & " " & main.lblu2.Text, "-"))
+        Label6.Text = Riga(main.tcomm.Text, Opzione(main.tcomm.Checked, main.ts.Text, main.lblu0.Text))
+        Label7.Text = Riga(main.acomm.Text, Opzione(main.acomm.Checked, main.tac.Text, main.lblu1.Text))
+        Label8.Text = Riga(main.acommp.Text, Opzione(main.acommp.Checked, main.tacp.Text, main.lblu2.Text))
         If main.deccomm.Checked Then
             Label9.Text = Riga(main.deccomm.Text, main.comdepresst.Text & " " & main.lblu4.Text)
         Else
-            Label9.Text = Riga(main.presscomm.Text, If(main.presscomm.Checked, main.compresst.Text & " " & main.lblu3.Text, "-"))
+            Label9.Text = Riga(main.presscomm.Text, Opzione(main.presscomm.Checked, main.compresst.Text, main.lblu3.Text))
         End If
         Label10.Text = Riga(main.Label21.Text, main.ssound.Text) & " - " & Riga(main.Label23.Text, main.LSC.Text)
         RefreshForm(Me, M3EXP.ToolTip1)
@@ -158,6 +158,14 @@ Public Class rapp
 
     Private Function Riga(ByVal caption As String, ByVal value As String) As String
         Return caption & " : " & value
+    End Function
+
+    ''' <summary>
+    ''' The value with its unit where the option is on, "-" where it is off.
+    ''' </summary>
+    Private Function Opzione(ByVal attiva As Boolean, ByVal valore As String, ByVal unita As String) As String
+        If attiva Then Return valore & " " & unita
+        Return "-"
     End Function
 
     Private Sub PrintButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrintButton.Click

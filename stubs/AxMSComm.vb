@@ -13,7 +13,7 @@ Namespace AxMSCommLib
         Private Shared ReadOnly Ansi As System.Text.Encoding = System.Text.Encoding.GetEncoding(1252)
 
         Private ReadOnly received As New List(Of Byte)
-        Private WithEvents poll As New System.Windows.Forms.Timer With {.Interval = 10}
+        Private WithEvents poll As New System.Windows.Forms.Timer
         Private client As TcpClient
         Private port As Short = 1
 
@@ -26,6 +26,7 @@ Namespace AxMSCommLib
 
         Public Sub New()
             Visible = False
+            poll.Interval = 10
         End Sub
 
         Public Shared ReadOnly Property TcpBase() As Integer
@@ -48,7 +49,7 @@ Namespace AxMSCommLib
 
         Public Property PortOpen() As Boolean
             Get
-                Return client IsNot Nothing
+                Return Not client Is Nothing
             End Get
             Set(ByVal v As Boolean)
                 If v = PortOpen Then Return
@@ -63,7 +64,8 @@ Namespace AxMSCommLib
                         received.Clear()
                     End SyncLock
                     client = c
-                    Dim reader As New Thread(AddressOf Receive) With {.IsBackground = True}
+                    Dim reader As New Thread(AddressOf Receive)
+                    reader.IsBackground = True
                     reader.Start(c)
                     poll.Start()
                 Else

@@ -103,7 +103,7 @@ Namespace SoftwareFX.ChartFX
         Public Sub CloseData(ByVal what As COD)
             If openPoints > 0 Then
                 For s = 0 To openValues.Count - 1
-                    Dim d = SeriesData(s)
+                    Dim d As List(Of Double) = SeriesData(s)
                     d.RemoveAt(0)
                     d.Add(openValues(s))
                 Next

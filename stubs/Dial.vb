@@ -40,7 +40,9 @@ Namespace KineticaRT.Controls
             Dim side As Integer = Math.Min(Width, Height) - 2
             e.Graphics.FillEllipse(Brushes.Black, 0, 0, side, side)
             e.Graphics.DrawEllipse(Pens.Silver, 0, 0, side, side)
-            Dim fmt As New StringFormat With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+            Dim fmt As New StringFormat
+            fmt.Alignment = StringAlignment.Center
+            fmt.LineAlignment = StringAlignment.Center
             Dim box As New RectangleF(0, 0, side, side)
             e.Graphics.DrawString(Text & vbCrLf & Needle.Value.ToString("0.##"), Font, Brushes.White, box, fmt)
         End Sub

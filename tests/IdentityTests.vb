@@ -43,10 +43,10 @@
     <Test()> Public Sub TheIdentityBoxWritesSerialInstallerAndDate()
         Store(224, "Old Fitter      ")
         ConnectToEcu()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         Assert.IsTrue(PumpUntil(Function() Not main.Timer3.Enabled And main.HWV.Text <> "-"), "first read")
         main.Button4.PerformClick()
-        Dim box = Forms.UploaderX
+        Dim box As UploaderX = Forms.UploaderX
         Assert.IsTrue(box.Visible)
         Assert.AreEqual(main.instll.Text, dtREP.TextBox2.Text)
         dtREP.TextBox1.Text = "SN42"

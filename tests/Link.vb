@@ -10,7 +10,7 @@ Friend Module Link
 
     Public Function StartEcu(Optional ByVal eepromFile As String = Nothing) As EcuStandIn.Ecu
         Environment.SetEnvironmentVariable("M3EXP_COMM_TCP_BASE", CStr(TcpBase))
-        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
             savedPorts.Clear()
             For Each name In key.GetValueNames()
                 savedPorts(name) = key.GetValue(name)
@@ -25,7 +25,7 @@ Friend Module Link
         If dtREP.co.PortOpen Then Forms.M3EXP.connect.Checked = False
         ecu.Stop()
         EcuStandIn.Ecu.UnregisterPort(EcuPort)
-        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
             For Each saved In savedPorts
                 key.SetValue(saved.Key, saved.Value)
             Next
@@ -67,7 +67,7 @@ Friend Class RawPeer
     Public Sub Send(ByVal ParamArray bytes As Integer())
         client.GetStream().Write(bytes.Select(Function(b) CByte(b)).ToArray(), 0, bytes.Length)
         Pump(0.1)
-        Assert.IsTrue(PumpUntil(Function() dtREP.co.InBufferCount = 0), "bytes taken " & dtREP.co.InBufferCount & " " & dtREP.co.RThreshold & " " & SuccessPack & " " & FailedPack)
+        Assert.IsTrue(PumpUntil(Function() dtREP.co.InBufferCount = 0), "bytes taken")
     End Sub
 
     Public Sub Frame(ByVal address As Integer, ByVal data As Integer)

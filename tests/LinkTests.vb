@@ -5,7 +5,7 @@
 
     <Test()> Public Sub ConnectStartsTheLiveTimersAndDisconnectStopsThem()
         ConnectToEcu()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         Assert.AreEqual("AUTO", main.PortID.Items(0))
         Assert.IsTrue(dtREP.co.PortOpen)
         Assert.AreEqual(EcuPort, dtREP.co.CommPort)
@@ -30,7 +30,7 @@
 
     <Test()> Public Sub LiveReadingsReachTheDialsAndLabels()
         ConnectToEcu()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         Assert.IsTrue(PumpUntil(Function() RPM > 0 And TWat > 0 And TjPet > 0 And Mapv > 0), "readings")
         Dim seen As String = Nothing, shown As String = Nothing
         ' A tick handler added here runs right after the window's own, so both see the same readings.
@@ -38,7 +38,7 @@
                                          seen = String.Join("|", RPM, RPM / 100, TWat & "°C", Format(TjPet, "0.0"), Format(Mapv, "0.00") & " Bar", CDbl(Mapv))
                                          shown = String.Join("|", main.e_rpm.Text, main.contagiri.Needle.Value, main.etrid.Text, main.Labeltpet.Text, main.emap.Text, main.manometro_map.Needle.Value)
                                      End Sub
-        Assert.IsTrue(PumpUntil(Function() seen IsNot Nothing), "tick")
+        Assert.IsTrue(PumpUntil(Function() Not seen Is Nothing), "tick")
         Assert.AreEqual(seen, shown)
         Assert.AreEqual(0, RPM Mod 120)
         Assert.IsTrue(PumpUntil(Function() main.intmon2.Text.Contains(" fr/s")), "link speed")
@@ -47,7 +47,7 @@
 
     <Test()> Public Sub CommandsShowTheRedLedUntilTheEcuEchoesThem()
         ConnectToEcu()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         Assert.IsTrue(PumpUntil(Function() RPM > 0), "readings")
         main.Button1.PerformClick()
         Assert.AreEqual(45, dtREP.COMTX)

@@ -13,7 +13,7 @@
     End Sub
 
     <Test()> Public Sub ChoosingALanguageRecaptionsTheWindow()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         CollectionAssert.AreEquivalent(New String() {"English", "Italiano"}, main.ComboBox2.Items)
         Assert.AreEqual("Connetti", main.connect.Text)
         main.ComboBox2.SelectedItem = "English"
@@ -38,15 +38,28 @@
         Assert.IsTrue(Forms.M3EXP.RadioButton1.Checked)
     End Sub
 
-    <Test()> Public Sub ShippedCalibrationFilesFeedTheConversions()
-        CollectionAssert.Contains(Forms.M3EXP.ComboBox4.Items, "Standard")
-        Assert.AreEqual("Standard", SPFile)
-        Assert.AreEqual(77, GetADCValFromPress(1.0))
-        Assert.AreEqual(0.9986, GetPressFromADCVal(77), 0.0001)
+    <Test()> Public Sub ChosenCalibrationFilesFeedTheConversions()
+        Dim wide As String = Path.Combine(ProgramDir, "Pressure Sensors", "Wide.dec_ps")
+        File.WriteAllLines(wide, {"#DEC2001 Pressure Sensor Module", "5.0", "0.00159", "0"})
+        Try
+            Forms.M3EXP.Dispose()
+            Forms.M3EXP = Nothing
+            Forms.M3EXP.Show()
+            Dim main As M3EXP = Forms.M3EXP
+            main.ComboBox4.SelectedItem = "Standard"
+            main.ComboBox4.SelectedItem = "Wide"
+            Assert.AreEqual("Wide", SPFile)
+            Assert.AreEqual(39, GetADCValFromPress(1.0))
+            Assert.AreEqual(1.0, GetPressFromADCVal(39), 0.001)
+            main.ComboBox4.SelectedItem = "Standard"
+            Assert.AreEqual(77, GetADCValFromPress(1.0))
+        Finally
+            File.Delete(wide)
+        End Try
         Assert.AreEqual(104, SetTemp(50))
         Assert.AreEqual(50, GetTemp(104))
         Assert.AreEqual(0, GetTemp(250))
-        Assert.AreEqual(1.2, MapMax, 0.0001)
+        Assert.AreEqual(120, TempMax)
         Assert.AreEqual(8000, RPMmax)
     End Sub
 
@@ -67,9 +80,9 @@
         Dim wrong As String = Path.Combine(ProgramDir, "Pressure Sensors", "Wrong.dec_ps")
         File.WriteAllLines(wrong, {"#Some other module", "1", "1", "1"})
         Try
-            Using closer As New MessageBoxCloser()
+            Using answer As New DialogAnswerer()
                 ImpostaParametriSensorePressione("Wrong")
-                Assert.AreEqual(1, closer.Closed, "message box")
+                Assert.AreEqual(1, answer.Answered, "message box")
             End Using
             Assert.AreEqual(77, GetADCValFromPress(1.0))
         Finally

@@ -31,7 +31,7 @@
         Dim logs As String = Path.Combine(ProgramDir, "Logs", "Connections")
         If Directory.Exists(logs) Then Directory.Delete(logs, True)
         ConnectAndRead()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         Assert.AreEqual("AB123456", main.serno.Text)
         Assert.AreEqual("Fitter Two      ", main.instll.Text)
         Assert.AreEqual("15/6/2009", main.instdt.Text)
@@ -45,7 +45,7 @@
         Assert.AreEqual(1, main.LSC.SelectedIndex)
         Assert.AreEqual("1.0", main.compresst.Text)
         Assert.AreEqual("0.5", main.tacp.Text)
-        Dim logFiles = Directory.GetFiles(logs)
+        Dim logFiles As String() = Directory.GetFiles(logs)
         Assert.AreEqual(1, logFiles.Length)
         StringAssert.Contains("AB123456", Path.GetFileName(logFiles(0)))
         StringAssert.Contains("ECU : AB123456", File.ReadAllText(logFiles(0)))
@@ -55,7 +55,7 @@
 
     <Test()> Public Sub AWriteStoresTheSixParametersAndReadsThemBack()
         ConnectAndRead()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         main.tcomm.Checked = True
         main.ts.Text = "45"
         main.acomm.Checked = False
@@ -82,7 +82,7 @@
     End Sub
 
     <Test()> Public Sub SetupBoxesShowTheirValuesAndBuildTheOptionByte()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         main.tcomm.Checked = True
         Assert.IsTrue(main.ts.Visible And main.ts.Enabled)
         main.tcomm.Checked = False
@@ -107,7 +107,7 @@
     End Sub
 
     <Test()> Public Sub DefaultsAreSavedAndRestored()
-        Dim main = Forms.M3EXP
+        Dim main As M3EXP = Forms.M3EXP
         main.tcomm.Checked = True
         main.ts.Text = "35"
         main.presscomm.Checked = True

@@ -38,27 +38,33 @@ Friend Module Ui
     End Sub
 
     Public Function RegisteredUser() As String
-        Dim key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481")
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481")
         If key Is Nothing Then Return Nothing
         Return CStr(key.GetValue("username"))
     End Function
 End Module
 
-''' <summary>Closes the program's message boxes as they open, and counts them.</summary>
-Friend Class MessageBoxCloser
+''' <summary>Answers the program's dialogs as they open, message boxes and the print dialog: OK where the dialog has
+''' one, else it is closed. Counts them.</summary>
+Friend Class DialogAnswerer
     Implements IDisposable
-    Public Closed As Integer
-    Private WithEvents watch As New Timer With {.Interval = 50}
+    Public Answered As Integer
+    Private WithEvents watch As New Timer()
 
     Public Sub New()
+        watch.Interval = 50
         watch.Start()
     End Sub
 
     Private Sub watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles watch.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().FullName.Contains("MessageBox") Then
-                Closed += 1
-                f.Close()
+            If f.Modal Then
+                Answered += 1
+                If f.AcceptButton Is Nothing Then
+                    f.Close()
+                Else
+                    f.AcceptButton.PerformClick()
+                End If
             End If
         Next
     End Sub

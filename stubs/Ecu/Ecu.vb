@@ -29,13 +29,14 @@ Public Class Ecu
             Eeprom(i) = 255
         Next
         Me.eepromFile = eepromFile
-        If eepromFile IsNot Nothing AndAlso IO.File.Exists(eepromFile) Then
+        If IO.File.Exists(eepromFile) Then
             Dim saved As Byte() = IO.File.ReadAllBytes(eepromFile)
             Array.Copy(saved, Eeprom, Math.Min(saved.Length, 256))
         End If
         listener = New TcpListener(IPAddress.Loopback, tcpPort)
         listener.Start()
-        Dim t As New Thread(AddressOf Serve) With {.IsBackground = True}
+        Dim t As New Thread(AddressOf Serve)
+        t.IsBackground = True
         t.Start()
     End Sub
 
@@ -46,14 +47,14 @@ Public Class Ecu
 
     ''' <summary>Adds COM n to the serial ports of the registry, as plugging the interface in does.</summary>
     Public Shared Sub RegisterPort(ByVal comPort As Integer)
-        Using key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
             key.SetValue("\Device\VCP" & comPort, "COM" & comPort)
         End Using
     End Sub
 
     Public Shared Sub UnregisterPort(ByVal comPort As Integer)
-        Using key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", True)
-            If key IsNot Nothing Then key.DeleteValue("\Device\VCP" & comPort, False)
+        Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", True)
+            If Not key Is Nothing Then key.DeleteValue("\Device\VCP" & comPort, False)
         End Using
     End Sub
 
@@ -98,7 +99,11 @@ Public Class Ecu
                 writeStep = 2
                 Return
             Case 2
-                writeStep = If(b = 15, 3, 0)
+                If b = 15 Then
+                    writeStep = 3
+                Else
+                    writeStep = 0
+                End If
                 Return
             Case 3
                 Store(writeAddress, b)
@@ -122,14 +127,14 @@ Public Class Ecu
     Private Sub Store(ByVal address As Integer, ByVal data As Byte)
         SyncLock Eeprom
             Eeprom(address) = data
-            If eepromFile IsNot Nothing Then IO.File.WriteAllBytes(eepromFile, Eeprom)
+            If Not eepromFile Is Nothing Then IO.File.WriteAllBytes(eepromFile, Eeprom)
         End SyncLock
     End Sub
 
     ''' <summary>The settings and identity in ascending address order.</summary>
     Public Function Settings() As List(Of KeyValuePair(Of Integer, Integer))
         Dim frames As New List(Of KeyValuePair(Of Integer, Integer))
-        Dim add = Sub(address As Integer, data As Integer) frames.Add(New KeyValuePair(Of Integer, Integer)(address, data))
+        Dim add As Action(Of Integer, Integer) = Sub(address As Integer, data As Integer) frames.Add(New KeyValuePair(Of Integer, Integer)(address, data))
         add(21, Eeprom(1))
         add(22, Eeprom(2))
         add(27, Eeprom(16))
@@ -159,7 +164,7 @@ Public Class Ecu
         Dim rpm As Double = 2000 + 1000 * swing
         Dim petrolTime As Integer = CInt(40 + 15 * swing)
         Dim frames As New List(Of KeyValuePair(Of Integer, Integer))
-        Dim add = Sub(address As Integer, data As Integer) frames.Add(New KeyValuePair(Of Integer, Integer)(address, data))
+        Dim add As Action(Of Integer, Integer) = Sub(address As Integer, data As Integer) frames.Add(New KeyValuePair(Of Integer, Integer)(address, data))
         add(157, CInt(rpm / 120))
         add(190, CInt(45 + 12 * swing))
         add(178, CInt(130 + 8 * Math.Sin(t)))
@@ -169,8 +174,13 @@ Public Class Ecu
         add(173, CInt(25 + 20 * Math.Cos(3 * t)))
         add(139, petrolTime)
         add(164, CInt(128 + 10 * Math.Sin(t / 3)))
-        add(137, If(gasMode, 2, 4))
-        add(161, If(gasMode, 128, 2))
+        If gasMode Then
+            add(137, 2)
+            add(161, 128)
+        Else
+            add(137, 4)
+            add(161, 2)
+        End If
         add(123, 1 << (CInt(t * 10) Mod 4))
         Return frames
     End Function
