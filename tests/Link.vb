@@ -95,6 +95,12 @@ End Class
         Forms.M3EXP.Dispose()
     End Sub
 
+    ''' <summary>Connects; the connection's first read then runs through Timer2.</summary>
+    Protected Sub ConnectAndRead()
+        ConnectToEcu()
+        Assert.IsTrue(PumpUntil(Function() Not Forms.M3EXP.Timer2.Enabled And Not Forms.M3EXP.Timer3.Enabled And Forms.M3EXP.HWV.Text <> "-"), "read")
+    End Sub
+
     ''' <summary>Puts the text's characters into the ECU's EEPROM from the address on.</summary>
     Protected Sub Store(ByVal address As Integer, ByVal text As String)
         For i = 0 To text.Length - 1

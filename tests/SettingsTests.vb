@@ -12,12 +12,6 @@
         File.Delete(Path.Combine(ProgramDir, "defaults.def"))
     End Sub
 
-    ''' <summary>Connects; the connection's first read then runs through Timer2.</summary>
-    Private Sub ConnectAndRead()
-        ConnectToEcu()
-        Assert.IsTrue(PumpUntil(Function() Not Forms.M3EXP.Timer2.Enabled And Not Forms.M3EXP.Timer3.Enabled And Forms.M3EXP.HWV.Text <> "-"), "read")
-    End Sub
-
     <Test()> Public Sub AReadShowsTheEcuSettingsAndIdentityAndLogsTheConnection()
         Store(248, "AB123456")
         Store(224, "Fitter Two      ")
