@@ -44,6 +44,7 @@ Namespace SoftwareFX.ChartFX
             End Get
             Set(ByVal v As Integer)
                 pointCount = v
+                Dim s As List(Of Double)
                 For Each s In data
                     Resize(s, v)
                 Next
@@ -139,6 +140,7 @@ Namespace SoftwareFX.ChartFX
             Dim top As Double = 1, bottom As Double = 0
             For s = 0 To data.Count - 1
                 If attributes(s).Visible Then
+                    Dim v As Double
                     For Each v In data(s)
                         top = Math.Max(top, v)
                         bottom = Math.Min(bottom, v)

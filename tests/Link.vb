@@ -12,6 +12,7 @@ Friend Module Link
         Environment.SetEnvironmentVariable("M3EXP_COMM_TCP_BASE", CStr(TcpBase))
         Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
             savedPorts.Clear()
+            Dim name As String
             For Each name In key.GetValueNames()
                 savedPorts(name) = key.GetValue(name)
                 key.DeleteValue(name)
@@ -26,6 +27,7 @@ Friend Module Link
         ecu.Stop()
         EcuStandIn.Ecu.UnregisterPort(EcuPort)
         Using key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("HARDWARE\DEVICEMAP\SERIALCOMM")
+            Dim saved As KeyValuePair(Of String, Object)
             For Each saved In savedPorts
                 key.SetValue(saved.Key, saved.Value)
             Next

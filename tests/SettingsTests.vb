@@ -141,6 +141,7 @@
         dtREP.eeup_protocol()
         Assert.AreEqual(0, dtREP.EEUPStep)
         Assert.AreEqual(12, dtREP.DATOTX)
+        Dim expected As Integer
         For Each expected In {12, 17, 15, 99}
             dtREP.DATOTX = 256
             dtREP.eeup_protocol()

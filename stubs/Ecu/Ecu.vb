@@ -73,6 +73,7 @@ Public Class Ecu
     Private Sub Talk(ByVal client As TcpClient)
         Dim line As NetworkStream = client.GetStream()
         While running
+            Dim reading As KeyValuePair(Of Integer, Integer)
             For Each reading In LiveReadings()
                 Send(line, reading.Key, reading.Value)
                 Thread.Sleep(3)
@@ -114,6 +115,7 @@ Public Class Ecu
             Case 12
                 writeStep = 1
             Case 52
+                Dim setting As KeyValuePair(Of Integer, Integer)
                 For Each setting In Settings()
                     Send(line, setting.Key, setting.Value)
                 Next
