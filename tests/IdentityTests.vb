@@ -41,9 +41,8 @@
 
     <Test()> Public Sub TheIdentityBoxWritesSerialInstallerAndDate()
         Store(224, "Old Fitter      ")
-        ConnectToEcu()
+        ConnectAndRead()
         Dim main As M3EXP = Forms.M3EXP
-        Assert.IsTrue(PumpUntil(Function() Not main.Timer3.Enabled And main.HWV.Text <> "-"), "first read")
         main.Button4.PerformClick()
         Dim box As UploaderX = Forms.UploaderX
         Assert.IsTrue(box.Visible)
