@@ -10,6 +10,8 @@ Partial Public Class M3EXP
         Try
             ' A missing or unreadable picture only clears the image. The language change still
             ' goes ahead.
+            If Not PictureBox13.Image Is Nothing Then PictureBox13.Image.Dispose()
+            PictureBox13.Image = Nothing
             If (System.IO.File.Exists(My.Application.Info.DirectoryPath & "\" & LangDir & "\" & ComboBox2.Text & ".bmp")) Then
                 PictureBox13.Image = Image.FromFile(My.Application.Info.DirectoryPath & "\" & LangDir & "\" & ComboBox2.Text & ".bmp")
             Else
@@ -248,6 +250,7 @@ L0:
         On Error GoTo L00
         ' coX keeps the port number that intmon2 shows while connected.
         coX = dtREP.co.CommPort
+        OldKey.Close()
 
 L00:
     End Sub

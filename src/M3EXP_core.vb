@@ -299,14 +299,13 @@ Module M3EXP_core
                 PS_alfa = Textfile.ReadLine
                 PS_beta = Textfile.ReadLine
                 Vunit = 0.0203921568627451
-
+                SPFile = SPFileV
 
             Else
                 MsgBox("Sorry not valid pressure sensor file", MsgBoxStyle.Critical)
             End If
             Textfile.Close()
             Textfile = Nothing
-            SPFile = SPFileV
         Catch
         End Try
 
@@ -340,6 +339,7 @@ Module M3EXP_core
             Textfile = Nothing
             STFile = STFileV
         Catch
+            If Not Textfile Is Nothing Then Textfile.Close()
         End Try
 
     End Sub
@@ -469,6 +469,7 @@ Module M3EXP_core
                 End Try
 
             Else
+                Textfile.Close()
                 MsgBox("Sorry not valid init file", MsgBoxStyle.Critical)
             End If
 
@@ -530,6 +531,7 @@ Module M3EXP_core
                         Textfile = Nothing
                     End Try
                 Else
+                    Textfile.Close()
                     MsgBox("Sorry not valid def file", MsgBoxStyle.Critical)
                 End If
             End If
@@ -892,7 +894,7 @@ rtndat:
         'Set Default Test and Font
         stringToPrint = pers.nome_produttore & " - " & pers.nome_applicazione & " - " & pers.versione
         stringToPrint += vbCrLf & "Report ECU"
-        stringToPrint += vbCrLf & Format(Now, "dd/MM/yyyy hh:mm.ss")
+        stringToPrint += vbCrLf & Format(Now, "dd/MM/yyyy HH:mm.ss")
 
         e.Graphics.DrawImage(pers.LogoProd.Image, xPos, yPos)
         rectArea2 = New RectangleF(xPos + 100 + pers.LogoProd.Image.Width, yPos, wArea - pers.LogoProd.Image.Width - 100, hArea)
@@ -947,6 +949,9 @@ rtndat:
         e.Graphics.MeasureString(Mid(stringToPrint, CHARS_ALREADY_PRINTED2 + 1), tmpFont, New SizeF(wArea, hArea), fmt, charsFitted, linesFilled)
         e.Graphics.DrawString(Mid(stringToPrint, CHARS_ALREADY_PRINTED2 + 1), tmpFont, Brushes.Black, rectArea4, fmt)
         CHARS_ALREADY_PRINTED2 += charsFitted
+        printFont.Dispose()
+        tmpFont1.Dispose()
+        tmpFont.Dispose()
 
     End Sub
 

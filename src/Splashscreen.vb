@@ -49,7 +49,9 @@ Public Class SplashScreen
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\250481").SetValue("username", TextBox1.Text)
+        Dim key As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\250481")
+        key.SetValue("username", TextBox1.Text)
+        key.Close()
         Me.Hide()
         M3EXP.Visible = True
         M3EXP.dcktimer.Enabled = True

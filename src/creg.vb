@@ -1,10 +1,10 @@
 Module creg
     ''' <summary>
-    ''' Reads the registered user name (HKLM\SOFTWARE\250481, value "username") into utente and returns it;
+    ''' Reads the registered user name (HKCU\SOFTWARE\250481, value "username") into utente and returns it;
     ''' "" when none is registered.
     ''' </summary>
     Public Function aggiorna_utente() As String
-        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481", False)
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\250481", False)
         utente = ""
         If Not key Is Nothing Then
             utente = key.GetValue("username", "")

@@ -579,12 +579,14 @@ AGAIN:
             End If
             comp(valuecounter) = comPN
         Next
+        key.Close()
         Return comp
     End Function
     Public Sub searchcom(ByVal startport As Integer)
         Dim keycounter As Integer
-        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
         Dim comp() As Integer = elencaporte()
+        Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
+        If key Is Nothing Then Exit Sub
         Try
 
         Catch
@@ -613,6 +615,7 @@ AGAIN:
 
             End Try
         Next
+        key.Close()
         coX = co.CommPort
 
     End Sub
@@ -627,7 +630,7 @@ AGAIN:
             Exit Sub
         End Try
     End Sub
-    Public Sub SetCharInString(ByVal Str As Object, ByVal C As Char, ByVal Position As Integer, ByVal StringLenght As Integer)
+    Public Sub SetCharInString(ByRef Str As Object, ByVal C As Char, ByVal Position As Integer, ByVal StringLenght As Integer)
 
         Try
             Str = Mid(Str, 1, Position - 1) & C & Mid(Str, Position + 1, StringLenght - (Position - 1))

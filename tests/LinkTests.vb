@@ -28,6 +28,17 @@
         Assert.IsTrue(Forms.M3EXP.Timer1.Enabled)
     End Sub
 
+    <Test()> Public Sub AutoOnAMachineWithoutSerialPortsOpensNone()
+        Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("HARDWARE\DEVICEMAP\SERIALCOMM")
+        Forms.M3EXP.Show()
+        Forms.M3EXP.dcktimer.Enabled = True
+        Assert.IsTrue(PumpUntil(Function() Not Forms.M3EXP.dcktimer.Enabled), "port list")
+        Forms.M3EXP.connect.Checked = True
+        Assert.AreEqual("AUTO", Forms.M3EXP.PortID.Text)
+        Assert.IsFalse(dtREP.co.PortOpen)
+        Assert.IsFalse(Forms.M3EXP.Timer1.Enabled)
+    End Sub
+
     <Test()> Public Sub LiveReadingsReachTheDialsAndLabels()
         ConnectToEcu()
         Dim main As M3EXP = Forms.M3EXP
@@ -121,6 +132,12 @@ End Class
         CollectionAssert.AreEqual({True, False, False, False, False, False, False, True}, dtREP.Check_1)
         dtREP.Binario(0)
         CollectionAssert.AreEqual({False, False, False, False, False, False, False, False}, dtREP.Check_1)
+    End Sub
+
+    <Test()> Public Sub SetCharInStringReplacesOneCharacterOfTheCallersString()
+        Dim text As String = "ABCDE"
+        dtREP.SetCharInString(text, "x"c, 2, 5)
+        Assert.AreEqual("AxCDE", text)
     End Sub
 
     <Test()> Public Sub GetVoltGivesWholeMillivolts()

@@ -31,14 +31,14 @@ Friend Module Ui
 
     Public Sub SetRegisteredUser(ByVal name As String)
         If name Is Nothing Then
-            Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\250481", False)
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\250481", False)
         Else
-            Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\250481").SetValue("username", name)
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\250481").SetValue("username", name)
         End If
     End Sub
 
     Public Function RegisteredUser() As String
-        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\250481")
+        Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\250481")
         If key Is Nothing Then Return Nothing
         Return CStr(key.GetValue("username"))
     End Function
