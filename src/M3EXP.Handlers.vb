@@ -35,7 +35,7 @@ Partial Public Class M3EXP
 
     End Sub
 
-    Private Sub tcomm_CheckedChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcomm.CheckedChanged
+    Private Sub tcomm_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcomm.CheckedChanged
         On Error Resume Next
         If tcomm.Checked = True Then
             ts.Enabled = True
@@ -65,7 +65,7 @@ L0:
     End Sub
 
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acomm.CheckedChanged
+    Private Sub acomm_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles acomm.CheckedChanged
         If acomm.Checked = True Then
             tac.Enabled = True
             bkbutt1.Visible = True
@@ -182,7 +182,7 @@ L0:
         End If
 
     End Sub
-    Private Sub CheckBox6_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles connect.CheckedChanged
+    Private Sub connect_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles connect.CheckedChanged
         ' Any error, including a failed port open, jumps to L0. This skips starting the timers and
         ' enabling Read/Write.
         On Error GoTo L0

@@ -1,7 +1,7 @@
 Public Class SplashScreen
     Public valoreletto As String
 
-    Private Sub splashl_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Private Sub SplashScreen_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim apt As New VarApp.Applicazione
         Me.BackgroundImage = apt.BackgroundImage
         Label3.Text = "Loading User info.."

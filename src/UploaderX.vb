@@ -14,7 +14,7 @@ Public Class UploaderX
         dtREP.GroupBox1.Location = New Point(0, 0)
         ClientSize = dtREP.GroupBox1.Size
         Controls.Add(dtREP.GroupBox1)
-        AddHandler dtREP.STATSTEPChanged, AddressOf statstep_TextChanged
+        AddHandler dtREP.STATSTEPChanged, AddressOf dtREP_STATSTEPChanged
     End Sub
 
     Private Sub UploaderX_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -24,7 +24,7 @@ Public Class UploaderX
         End If
     End Sub
 
-    Private Sub Uploader_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+    Private Sub UploaderX_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         dtREP.TextBox1.Text = M3EXP.serno.Text
         dtREP.TextBox2.Text = M3EXP.instll.Text
         dtREP.TextBox3.Text = M3EXP.instdt.Text
@@ -32,7 +32,7 @@ Public Class UploaderX
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles scrivi.Click
+    Private Sub scrivi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles scrivi.Click
         Dim i As Integer
         Dim k As Integer
         idecu = dtREP.TextBox1.Text
@@ -88,7 +88,7 @@ Public Class UploaderX
 
     End Sub
 
-    Private Sub statstep_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtREP_STATSTEPChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Select Case dtREP.STATSTEP
             Case 0
                 M3EXP.intmon2.Text = "INIT.."
