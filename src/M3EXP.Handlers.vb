@@ -264,8 +264,7 @@ L00:
         End If
     End Sub
     Sub RTMREF()
-        Dim La1, La2 As Single
-        Dim Lac1 As Single
+        Dim Band As Single
         Dim L1, L2 As String
 
 
@@ -350,34 +349,32 @@ L00:
         End If
         L1 = "[     ]"
         L2 = "[     ]"
-        La1 = Lambda1
-        La2 = Lambda2
-        ' Lac1 is LambdaMax * 200 mV, the width of one of five bar bands. With LambdaMax = 5, Lac1
+        ' Band is LambdaMax * 200 mV, the width of one of five bar bands. With LambdaMax = 5, Band
         ' = 1000, so 2500 mV falls in the third band "[  ░  ]". A negative reading matches no band
         ' and keeps the empty bar.
-        Lac1 = LambdaMax / 0.005
+        Band = LambdaMax / 0.005
 
 
-        If La1 > Lac1 * 4 Then
+        If Lambda1 > Band * 4 Then
             L1 = "[    ░]"
-        ElseIf La1 > Lac1 * 3 Then
+        ElseIf Lambda1 > Band * 3 Then
             L1 = "[   ░ ]"
-        ElseIf La1 > Lac1 * 2 Then
+        ElseIf Lambda1 > Band * 2 Then
             L1 = "[  ░  ]"
-        ElseIf La1 > Lac1 * 1 Then
+        ElseIf Lambda1 > Band * 1 Then
             L1 = "[ ░   ]"
-        ElseIf La1 >= 0 Then
+        ElseIf Lambda1 >= 0 Then
             L1 = "[░    ]"
         End If
-        If La2 > Lac1 * 4 Then
+        If Lambda2 > Band * 4 Then
             L2 = "[    ░]"
-        ElseIf La2 > Lac1 * 3 Then
+        ElseIf Lambda2 > Band * 3 Then
             L2 = "[   ░ ]"
-        ElseIf La2 > Lac1 * 2 Then
+        ElseIf Lambda2 > Band * 2 Then
             L2 = "[  ░  ]"
-        ElseIf La2 > Lac1 * 1 Then
+        ElseIf Lambda2 > Band * 1 Then
             L2 = "[ ░   ]"
-        ElseIf La2 >= 0 Then
+        ElseIf Lambda2 >= 0 Then
             L2 = "[░    ]"
         End If
 
@@ -385,8 +382,8 @@ L00:
         Label8.Text = "O2 -2 " & Format(Lambda2, "0000") & " mV " & L2
 
         ' A reading above 1300 mV widens the lambda scale to 5. Nothing here lowers it again.
-        If (La1 / 1000) > 1.3 Then LambdaMax = 5
-        If (La2 / 1000) > 1.3 Then LambdaMax = 5
+        If (Lambda1 / 1000) > 1.3 Then LambdaMax = 5
+        If (Lambda2 / 1000) > 1.3 Then LambdaMax = 5
 
     End Sub
     Sub chart1_ref()

@@ -183,20 +183,20 @@ Module M3EXP_core
 
         If press.ToString <> "" Then
             Try
-                Dim RatioA
-                Dim VoltA
-                Dim RPA
+                Dim Alfa
+                Dim Beta
+                Dim Supply
                 ' Pressure is scaled by 100 and converted to Integer, so 1.234 becomes 123 before
                 ' the formula is applied.
                 TempRes = press * 100
-                RatioA = Val(PS_alfa)
-                VoltA = Val(PS_beta)
-                RPA = Val(PS_VS)
+                Alfa = Val(PS_alfa)
+                Beta = Val(PS_beta)
+                Supply = Val(PS_VS)
 
                 ' PS_VS, PS_alfa and PS_beta hold strings once a sensor file is loaded, so Val is
                 ' needed here. Example with the built-in values and press 1.0: 100 * 0.00318 -
                 ' 0.00353 = 0.31447, times 5 = 1.57235, divided by Vunit ≈ 77.1, stored as 77.
-                TempRes = Val((RPA * (TempRes * RatioA + VoltA) / Vunit))
+                TempRes = Val((Supply * (TempRes * Alfa + Beta) / Vunit))
                 ' A negative count is clamped to 0. Any conversion error also returns 0, so 0
                 ' cannot be told apart from a failed conversion.
                 If TempRes < 0 Then
@@ -216,16 +216,16 @@ Module M3EXP_core
     Public Function GetPressFromADCVal(ByVal ADCVal As Integer) As Single
         Dim PressVal
         If ADCVal > 0 Then
-            Dim Tempressive As Single
-            Dim TempRes As Single
-            Dim RP As Single
-            TempRes = ADCVal * Vunit
-            RP = Val(PS_VS)
-            Tempressive = TempRes / RP
+            Dim VoltRatio As Single
+            Dim Volt As Single
+            Dim Supply As Single
+            Volt = ADCVal * Vunit
+            Supply = Val(PS_VS)
+            VoltRatio = Volt / Supply
             ' This is the inverse of GetADCValFromPress. A count of 77 gives back about 99.86,
             ' which becomes 0.9986 after the final division by 100. Counts of 0 or less map to
             ' pressure 0.
-            PressVal = (Tempressive - Val(PS_beta)) / Val(PS_alfa)
+            PressVal = (VoltRatio - Val(PS_beta)) / Val(PS_alfa)
 
         Else
             PressVal = 0

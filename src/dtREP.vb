@@ -84,8 +84,8 @@ Friend Class dtREP
 	
 	Public Sub PROTOCOLLO()
 		
-		Dim IDINSTR As Integer
-		Dim IDECURT As Integer
+		Dim IDECUPOS As Integer
+		Dim IDINSTPOS As Integer
 		Dim comptx As Integer
 		Dim CO0 As Integer
 		Dim CO1 As Integer
@@ -153,8 +153,8 @@ DataErr:
 										' Odd addresses map to character positions 1 to 8, for
 										' example 101 to 1 and 115 to 8. A data byte of 255 leaves
 										' that character unchanged.
-										IDINSTR = CInt((Indirizzo - 100 + 1) / 2)
-										IDECU = Mid(IDECU, 1, IDINSTR - 1) & Chr(Dato) & Mid(IDECU, IDINSTR + 1, 8 - (IDINSTR - 1))
+										IDECUPOS = CInt((Indirizzo - 100 + 1) / 2)
+										IDECU = Mid(IDECU, 1, IDECUPOS - 1) & Chr(Dato) & Mid(IDECU, IDECUPOS + 1, 8 - (IDECUPOS - 1))
 									End If
 							End Select
 							
@@ -164,8 +164,8 @@ DataErr:
 								Case 140 To 155
 									' Addresses 140 to 155 map to positions 1 to 16. Address 156
 									' is accepted but stores nothing.
-									IDECURT = Indirizzo - 139
-									IDINST = Mid(IDINST, 1, IDECURT - 1) & Chr(Dato) & Mid(IDINST, IDECURT + 1, 16 - (IDECURT - 1))
+									IDINSTPOS = Indirizzo - 139
+									IDINST = Mid(IDINST, 1, IDINSTPOS - 1) & Chr(Dato) & Mid(IDINST, IDINSTPOS + 1, 16 - (IDINSTPOS - 1))
 									
 							End Select
 						Case 41, 42
