@@ -106,7 +106,6 @@ L0:
         ' 4, acommp = 128, and LSC index 0..4 adds 64, 32, 16, 8 or 4. Example: ssound and acommp
         ' checked with LSC index 1 gives 1 + 128 + 32 = 161. Any other LSC index adds nothing.
         usst = 0
-        Dim ua As Integer
         If ssound.Checked = True Then usst = usst + 1
         If presscomm.Checked = True Then usst = usst + 2
         If deccomm.Checked = True Then usst = usst + 4
@@ -189,7 +188,7 @@ L0:
         Dim OldKey As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
         Dim a As Integer
         Dim plist(20) As Integer
-        Dim nomec, comport As String
+        Dim comport As String
         Dim comportn As Integer
         If connect.Checked = True Then
 
@@ -203,7 +202,6 @@ L0:
                 ' Value data reads like "COM3" or "COM12", so the digits from position 4 give 3 or
                 ' 12. plist holds at most 21 ports, in registry value order.
                 For a = 0 To OldKey.ValueCount - 1
-                    nomec = Mid(OldKey.GetValueNames()(a), 9)
                     comport = OldKey.GetValue(OldKey.GetValueNames()(a))
                     comportn = Val(Mid(comport, 4, 2))
                     plist(a) = comportn
@@ -290,20 +288,20 @@ L00:
 
 
             ' The rev counter reads in hundreds, so 3000 rpm shows 30.
-            contagiri.Needle.Value = Convert.ToDouble(RPM / 100)
+            contagiri.Needle.Value = RPM / 100
             e_rpm.Text = RPM
             Label10.Text = RPM
-            If CheckBox9.Checked = True Then manometro_map.Needle.Value = Convert.ToDouble(Mapv)
+            If CheckBox9.Checked = True Then manometro_map.Needle.Value = Mapv
 
             emap.Text = Format(Mapv, "0.00") + " Bar"
 
-            If CheckBox10.Checked = True Then manometro_gas.Needle.Value = Convert.ToDouble(Pgas)
+            If CheckBox10.Checked = True Then manometro_gas.Needle.Value = Pgas
 
             epgas.Text = Format(Pgas, "0.00") + " Bar"
 
-            If CheckBox16.Checked = True Then Termometro_acqua.Needle.Value = Convert.ToDouble(TWat)
+            If CheckBox16.Checked = True Then Termometro_acqua.Needle.Value = TWat
             etrid.Text = TWat & "°C"
-            If CheckBox15.Checked = True Then termometro_gas.Needle.Value = Convert.ToDouble(TGas)
+            If CheckBox15.Checked = True Then termometro_gas.Needle.Value = TGas
             etgas.Text = TGas & "°C"
             If CheckBox12.Checked = True Then chart1_ref()
 
@@ -504,19 +502,14 @@ L00:
         End If
     End Sub
     Private Sub AddPoint()
-
-        Dim i As SoftwareFX.ChartFX.COD
-        i = 17
-
-
         ' After 45 points the real-time style is set again and the count restarts.
-        If nOffset = 45 Then
-            Chart3.RealTimeSettings.Style = CType(2, SoftwareFX.ChartFX.RealTimeStyle)
+        If nOffset = BufferSize Then
+            Chart3.RealTimeSettings.Style = SoftwareFX.ChartFX.RealTimeStyle.NoWaitArrow
             Chart3.Refresh()
             nOffset = 0
         End If
         ' Values are written between OpenData and CloseData.
-        Chart3.OpenData(CType(129, SoftwareFX.ChartFX.COD), 2, 1)
+        Chart3.OpenData(SoftwareFX.ChartFX.COD.Values Or SoftwareFX.ChartFX.COD.AddPoints, 2, 1)
         If CheckBox1.Checked = True Then Chart3.Value(0, 0) = (Mapv - MapMin) / ((MapMax - MapMin) / 100)
         If CheckBox2.Checked = True Then Chart3.Value(1, 0) = (Pgas - PrailMin) / ((PrailMax - PrailMin) / 100)
         If CheckBox5.Checked = True Then Chart3.Value(4, 0) = (TGas - TempMin) / ((TempMax - TempMin) / 100)
@@ -528,7 +521,7 @@ L00:
 
 
         Chart3.Legend(0) = Format(Now, "HH:mm.ss")
-        Chart3.CloseData(i)
+        Chart3.CloseData(SoftwareFX.ChartFX.COD.Values Or SoftwareFX.ChartFX.COD.Scroll)
         nOffset = nOffset + 1
     End Sub
     ''' <summary>

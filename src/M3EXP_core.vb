@@ -133,7 +133,6 @@ Module M3EXP_core
             Dim tronco2 As Integer
             Dim str
             Dim count As Integer
-            elenco = System.IO.Directory.GetFiles(stringa, "*.dec_dict")
             tronco2 = Len(stringa)
             count = 0
             For Each str In elenco
@@ -155,7 +154,6 @@ Module M3EXP_core
 
             stringa = System.IO.Path.Combine(My.Application.Info.DirectoryPath, "Diagrams")
 
-            elenco = System.IO.Directory.GetFiles(stringa, "*.*")
             elenco = System.IO.Directory.GetFiles(stringa, "*.*")
 
             ' Only six slots exist. A seventh file throws and the caller gets "NC". Fewer files
@@ -265,7 +263,6 @@ Module M3EXP_core
         stringa = System.IO.Path.Combine(My.Application.Info.DirectoryPath, SPDir) & System.IO.Path.DirectorySeparatorChar
 
         elenco = System.IO.Directory.GetFiles(stringa, "*.dec_ps")
-        elenco = System.IO.Directory.GetFiles(stringa, "*.dec_ps")
         Dim nomi(elenco.Length - 1) As String
         Dim tronco As Integer
         Dim tronco2 As Integer
@@ -286,7 +283,6 @@ Module M3EXP_core
     Public Sub ImpostaParametriSensorePressione(ByVal SPFileV As String)
         PressSensFilePath = My.Application.Info.DirectoryPath & "\" & SPDir & "\" & SPFileV & ".dec_ps"
         Dim Textfile As System.IO.StreamReader
-        Dim readtext As String = ""
         Try
             Textfile = New System.IO.StreamReader(PressSensFilePath)
             Dim texts As String
@@ -314,7 +310,6 @@ Module M3EXP_core
     Public Sub ImpostaParametriSensoreTemperatura(ByVal STFileV As String)
         TempSensFilePath = My.Application.Info.DirectoryPath & "\" & STDir & "\" & STFileV & ".sen_tem"
         Dim Textfile As System.IO.StreamReader
-        Dim readtext As String = ""
         Try
             Textfile = New System.IO.StreamReader(TempSensFilePath)
             Dim texts As String
@@ -347,7 +342,6 @@ Module M3EXP_core
     Public Sub ImpostaParametriManometri()
         Dim ToolsInitFilePath As String
         Dim Textfile As System.IO.StreamReader
-        Dim readtext As String = ""
         ToolsInitFilePath = My.Application.Info.DirectoryPath & "\" & ToolsDir & "\Tools.dec_to"
         Try
             Textfile = New System.IO.StreamReader(ToolsInitFilePath)
@@ -433,7 +427,6 @@ Module M3EXP_core
 
     Public Sub CaricaIni()
         Dim Textfile As System.IO.StreamReader
-        Dim readtext As String = ""
         Try
             Textfile = New System.IO.StreamReader(My.Application.Info.DirectoryPath & "\init.ini")
             Dim texts As String
@@ -505,7 +498,6 @@ Module M3EXP_core
 
     Public Sub CaricaDef()
         Dim Textfile As System.IO.StreamReader
-        Dim readtext As String = ""
         Try
             ' If there is no defaults file, the defaults keep their current values and no message
             ' is shown.
@@ -710,7 +702,6 @@ rtndat:
     ''' </summary>
     Public Sub instid(ByVal i As Integer)
         Try
-            Dim temp As String
             dtREP.EEUPFLAG = True
             dtREP.EADD = (dtREP.stadd) + (i - 1)
             dtREP.EDT = Asc(Mid(idinst, i, 1))
@@ -718,7 +709,6 @@ rtndat:
                 dtREP.eeupframe = False
                 dtREP.ecount = 0
                 dtREP.EADD = 0
-                temp = PPI.Label1.Text
                 PPI.Close()
                 dtREP.STATSTEP = dtREP.STATSTEP + 1
             End If
@@ -768,27 +758,11 @@ rtndat:
     ''' 32, 16, 8 or 4. Example: sound + presscomm + index 1 = 35. Other LSC indices add nothing.
     ''' </summary>
     Public Sub usbyte()
-        usst = "0"
-        If M3EXP.ssound.Checked = 0 Then
-            usst = usst
-        Else
-            usst = usst + 1
-        End If
-        If M3EXP.presscomm.Checked = 0 Then
-            usst = usst
-        Else
-            usst = usst + 2
-        End If
-        If M3EXP.deccomm.Checked = 0 Then
-            usst = usst
-        Else
-            usst = usst + 4
-        End If
-        If M3EXP.acommp.Checked = 0 Then
-            usst = usst
-        Else
-            usst = usst + 128
-        End If
+        usst = 0
+        If M3EXP.ssound.Checked Then usst = usst + 1
+        If M3EXP.presscomm.Checked Then usst = usst + 2
+        If M3EXP.deccomm.Checked Then usst = usst + 4
+        If M3EXP.acommp.Checked Then usst = usst + 128
         Select Case M3EXP.LSC.SelectedIndex
             Case 0
                 usst = usst + 64
@@ -958,7 +932,6 @@ rtndat:
     Public Sub LogReport()
         Dim Textfile As System.IO.StreamWriter
         Dim Textfile2 As System.IO.StreamWriter
-        Dim temp As String = ""
         If Not (System.IO.Directory.Exists(My.Application.Info.DirectoryPath & "\Logs\Reports\")) Then
             MkDir(My.Application.Info.DirectoryPath & "\Logs\Reports\")
         End If
@@ -986,7 +959,6 @@ rtndat:
         Textfile.Close()
         Textfile = Nothing
 
-        temp = ""
         ' The same report is also written to the user's Documents folder.
         If Not (System.IO.Directory.Exists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & pers.nome_applicazione & "\Reports\")) Then
             MkDir(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & pers.nome_applicazione & "\Reports\")
@@ -1016,7 +988,6 @@ rtndat:
     Public Sub ConnectionLog()
         Try
             Dim textfile As System.IO.StreamWriter
-            Dim temp As String = ""
             If Not (System.IO.Directory.Exists(My.Application.Info.DirectoryPath & "\Logs\Connections\")) Then
                 MkDir(My.Application.Info.DirectoryPath & "\Logs\Connections\")
             End If
@@ -1035,7 +1006,6 @@ rtndat:
 
     Public Sub DisConnectionLog()
         Dim textfile As System.IO.StreamWriter
-        Dim temp As String = ""
 
         If Not (System.IO.Directory.Exists(My.Application.Info.DirectoryPath & "\Logs\Connections\")) Then
             MkDir(My.Application.Info.DirectoryPath & "\Logs\Connections\")

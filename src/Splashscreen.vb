@@ -25,7 +25,7 @@ Public Class SplashScreen
         ' ms per tick, 100 arrives after 20 ticks, about one second.
         If pbv.Text < 100 Then
             pbv.Text = pbv.Text + 5
-            pbspla.Value = CInt(CSng(pbv.Text))
+            pbspla.Value = CInt(pbv.Text)
         Else
             Timer1.Enabled = False
             ' An empty user name shows the registration box and shrinks the form to fit it instead

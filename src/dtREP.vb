@@ -224,7 +224,6 @@ DataErr:
 							
 							If Dato = DATOTX Or Dato = 32 Then
 								DATOTX = 256
-							Else
 							End If
 							
 							
@@ -406,10 +405,9 @@ DataErr:
 	End Sub
 	
 	Public Sub eeup_protocol()
-		Dim ip As Integer
 		' The next byte is taken only after the last one is acknowledged. Otherwise the step goes
 		' back to 0 and the four-byte sequence starts again.
-		Select Case CStr(DATOTX)
+		Select Case DATOTX
 			Case 256
 			Case Else : EEUPStep = 0
 				GoTo AAA
@@ -520,10 +518,7 @@ AGAIN:
                     eeupdc = 0
 
             End Select
-        Else
-
         End If
-        Dim ip As Integer
 
     End Sub
     Public Sub newinst()
@@ -587,11 +582,6 @@ AGAIN:
         Dim comp() As Integer = elencaporte()
         Dim key As RegistryKey = Registry.LocalMachine.OpenSubKey("HARDWARE\DEVICEMAP\SERIALCOMM", False)
         If key Is Nothing Then Exit Sub
-        Try
-
-        Catch
-
-        End Try
 
         For keycounter = 0 To key.ValueCount - 1
             Try
