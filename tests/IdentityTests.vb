@@ -1,4 +1,4 @@
-''' <summary>J7, J8: writing the ECU identity from the identity box, and the first init of a blank ECU.</summary>
+''' <summary>Writing the ECU identity from the identity box, and the first init of a blank ECU.</summary>
 <TestFixture()> Public Class IdentityTests
     Inherits EcuFixture
 

@@ -1,4 +1,4 @@
-''' <summary>J3, J4, J10: connect and disconnect, the live monitor and the ECU commands, with the ECU stand-in.</summary>
+''' <summary>Connect and disconnect, the live monitor and the ECU commands, with the ECU stand-in.</summary>
 <TestFixture()> Public Class LinkTests
     Inherits EcuFixture
 
@@ -75,7 +75,7 @@
     End Sub
 End Class
 
-''' <summary>The rules of the protocol that the live jobs rest on, fed byte by byte through the serial control.</summary>
+''' <summary>The rules of the protocol that the live readings rest on, fed byte by byte through the serial control.</summary>
 <TestFixture(), RequiresSTA()> Public Class ProtocolTests
     <TestFixtureSetUp()> Public Sub OpenTheMainWindow()
         Forms.M3EXP.Show()

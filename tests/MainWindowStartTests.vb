@@ -1,4 +1,4 @@
-''' <summary>J2, J12, J13, J14: what the main window loads when it opens.</summary>
+''' <summary>What the main window loads when it opens.</summary>
 <TestFixture(), RequiresSTA()> Public Class MainWindowStartTests
     <SetUp()> Public Sub FreshStart()
         File.Delete(Path.Combine(ProgramDir, "init.ini"))

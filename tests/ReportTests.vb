@@ -1,4 +1,4 @@
-''' <summary>J15: the report form after a read, its saved file and its printed page.</summary>
+''' <summary>The report form after a read, its saved file and its printed page.</summary>
 <TestFixture()> Public Class ReportTests
     Inherits EcuFixture
 

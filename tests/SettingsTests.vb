@@ -1,4 +1,4 @@
-''' <summary>J5, J6, J9, J11: reading and writing the ECU's settings, the setup options and the defaults.</summary>
+''' <summary>Reading and writing the ECU's settings, the setup options and the defaults.</summary>
 <TestFixture()> Public Class SettingsTests
     Inherits EcuFixture
 

@@ -1,4 +1,4 @@
-''' <summary>J1: the splash, the registration and the main window's close.</summary>
+''' <summary>The splash, the registration and the main window's close.</summary>
 <TestFixture(), RequiresSTA()> Public Class StartTests
     Private savedUser As String
 
