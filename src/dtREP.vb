@@ -327,7 +327,7 @@ DataErr:
 						Case 137
 							' A data byte of 0x35 jumps straight to the resync step, so none of
 							' the flags below change.
-							If Dato = &H35 Then GoTo 801
+							If Dato = &H35 Then GoTo Resync
 							Select Case Dato
 								Case &H4, &H44, &HC4, &H84
 									xpets = True
@@ -380,7 +380,7 @@ DataErr:
 				Else : FailedPack += 1
 				End If
 				
-801:			co.RThreshold = 1
+Resync:		co.RThreshold = 1
 				co.InputLen = 1
 				WaitSF = True
 				
@@ -410,7 +410,7 @@ DataErr:
 		Select Case DATOTX
 			Case 256
 			Case Else : EEUPStep = 0
-				GoTo AAA
+				GoTo Dispatch
 		End Select
 		
 		EEUPStep = EEUPStep + 1
@@ -434,7 +434,7 @@ DataErr:
 				EEUPStep = 0
 				EEUPFLAG = False
 		End Select
-AAA:
+Dispatch:
 		
 		If UPLOADTYPEID = False Then
 			If eeupframe = True Then all_upload()
