@@ -390,87 +390,87 @@ L00:
             Dim x, y As Integer
             x = TjPet * 10
             y = TjGas * 10
-            Dim zz, pp, ee, icolor, n As Integer
+            Dim pulse, period, gasExtra, petrolRest, n As Integer
             n = Chart1.NValues
-            Dim pencolor, pencolor2 As Byte
-            Dim obj, a, bb, c, cc, dd, e, ee1 As Short
-            Dim vv, offsetmult As Integer
-            ' w = 2 halves every width. TjPet 4.0 gives x = 40 and a pulse of zz = 20 samples.
-            zz = x / w
-            vv = RPM
-            If vv = 0 Then vv = 1
-            ' vv is forced to at least 1 so a stopped engine cannot divide by zero. Example: RPM
-            ' 3000 gives 1200000 / 3000 / 2 = 200 samples per period, capped at 500.
-            pp = (1200000 / vv) / w
-            If pp > 500 Then pp = 500
+            Dim petrolPulse, gasPulse As Byte
+            Dim pos, a, gasEnd, c, cc, dd, gasRest, hatchStart As Short
+            Dim rpmNonZero, offsetmult As Integer
+            ' w = 2 halves every width. TjPet 4.0 gives x = 40 and a pulse of 20 samples.
+            pulse = x / w
+            rpmNonZero = RPM
+            If rpmNonZero = 0 Then rpmNonZero = 1
+            ' rpmNonZero is at least 1 so a stopped engine cannot divide by zero. Example: RPM 3000
+            ' gives 1200000 / 3000 / 2 = 200 samples per period, capped at 500.
+            period = (1200000 / rpmNonZero) / w
+            If period > 500 Then period = 500
             offsetmult = 0
             ' The gas pulse is longer than the petrol pulse by half the difference between the two
             ' times.
-            ee = (y - x) / w
-            ee1 = 30 / w
-            Dim sh(1, 800) As Integer
+            gasExtra = (y - x) / w
+            hatchStart = 30 / w
+            Dim samples(1, 800) As Integer
 
-            obj = 38
+            pos = 38
             If dtREP.xgpls Then
-                icolor = 9
-                pencolor = 7
-                e = 6
-                pencolor2 = 4
+                petrolRest = 9
+                petrolPulse = 7
+                gasRest = 6
+                gasPulse = 4
                 Chart1.Series(1).Visible = True
             Else
-                icolor = 9
-                pencolor = 4
+                petrolRest = 9
+                petrolPulse = 4
                 Chart1.Series(1).Visible = False
             End If
 
 
-            ' With no pulse width or period, series 1 is left flat at level e. e is 0 unless xgpls
-            ' is set.
-            If zz > 0 And pp > 0 Then
-                For ic = 0 To obj
-                    sh(0, ic) = icolor
+            ' With no pulse width or period, series 1 is left flat at level gasRest, which is 0 unless
+            ' xgpls is set.
+            If pulse > 0 And period > 0 Then
+                For ic = 0 To pos
+                    samples(0, ic) = petrolRest
                 Next
-                Do While obj < n
-                    For c = obj To obj + zz
-                        sh(0, c) = pencolor
+                Do While pos < n
+                    For c = pos To pos + pulse
+                        samples(0, c) = petrolPulse
                     Next
-                    sh(1, obj + zz) = icolor + 1
-                    For cc = obj + zz + 1 To obj + zz + 1 + pp
-                        sh(0, cc) = icolor
+                    samples(1, pos + pulse) = petrolRest + 1
+                    For cc = pos + pulse + 1 To pos + pulse + 1 + period
+                        samples(0, cc) = petrolRest
                     Next
-                    obj = obj + zz + pp
+                    pos = pos + pulse + period
                 Loop
-                obj = 38
-                For dd = 0 To obj + offsetmult
-                    sh(1, dd) = e
+                pos = 38
+                For dd = 0 To pos + offsetmult
+                    samples(1, dd) = gasRest
                 Next
                 cc = 0
                 Do While cc < n
-                    bb = obj + offsetmult + (zz - offsetmult) + ee
-                    For a = obj + offsetmult To bb
-                        ' After the first ee1 (15) samples of a gas pulse, the level alternates
-                        ' between pencolor2 and e, giving a hatched trace.
-                        If a > obj + offsetmult + ee1 Then
-                            If sh(1, a - 1) = pencolor2 Then sh(1, a) = e Else sh(1, a) = pencolor2
+                    gasEnd = pos + offsetmult + (pulse - offsetmult) + gasExtra
+                    For a = pos + offsetmult To gasEnd
+                        ' After the first hatchStart (15) samples of a gas pulse, the level
+                        ' alternates between gasPulse and gasRest, giving a hatched trace.
+                        If a > pos + offsetmult + hatchStart Then
+                            If samples(1, a - 1) = gasPulse Then samples(1, a) = gasRest Else samples(1, a) = gasPulse
                         Else
-                            sh(1, a) = pencolor2
+                            samples(1, a) = gasPulse
                         End If
                     Next
-                    sh(1, obj + offsetmult + (zz - offsetmult) + ee) = e + 1
-                    For cc = obj + offsetmult + (zz - offsetmult) + ee + 1 To obj + offsetmult + (zz - offsetmult) + (pp + offsetmult)
-                        sh(1, cc) = e
+                    samples(1, pos + offsetmult + (pulse - offsetmult) + gasExtra) = gasRest + 1
+                    For cc = pos + offsetmult + (pulse - offsetmult) + gasExtra + 1 To pos + offsetmult + (pulse - offsetmult) + (period + offsetmult)
+                        samples(1, cc) = gasRest
                     Next
 
-                    obj = obj + offsetmult + (zz - offsetmult) + (pp + 0)
+                    pos = pos + offsetmult + (pulse - offsetmult) + (period + 0)
                 Loop
             Else
                 For b = 0 To n
-                    sh(1, b) = e
+                    samples(1, b) = gasRest
                 Next
             End If
             For b = 0 To Chart1.NValues - 1
-                Chart1.Value(0, b) = sh(0, b)
-                Chart1.Value(1, b) = sh(1, b)
+                Chart1.Value(0, b) = samples(0, b)
+                Chart1.Value(1, b) = samples(1, b)
             Next
 
 
