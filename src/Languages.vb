@@ -3,7 +3,6 @@ Module Languages
     Public LanguageFilePath As String
     Function GetWord(ByVal WordID As String) As String
         Dim StrInput As String
-        Dim OldStrInput As String
         Dim Len_Str As Integer
         Dim FS As System.IO.StreamReader
         Dim Len_WordID As Integer
@@ -18,7 +17,7 @@ Module Languages
             If Not (WordID = "") Then
                 ' The first line must be the header; the second line is skipped.
                 StrInput = FS.ReadLine
-                OldStrInput = FS.ReadLine
+                FS.ReadLine()
 
                 If StrInput = "#DEC2001 Dictionary Module" Then
                     ' A blank line also ends the scan, because VB compares Nothing equal to "".
